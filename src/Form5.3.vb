@@ -218,6 +218,7 @@ SonParejos:
     End Sub
 
     Dim NL, GL, FL As Integer
+    Dim DifLblMovLeft, DifLblMovTop, OldMPX, OldMPY As Integer
     Dim MovLab As Boolean
 
     Sub PkLbl_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs)
