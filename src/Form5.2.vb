@@ -66,22 +66,6 @@ Partial Public Class Form5
 
         ' The last item is the "#DATA" line, so these fields are found by counting back from it.
         ' The header lines just before "#DATA" must keep this fixed order.
-        ListBox2.SelectedIndex = ListBox2.Items.Count - 2 'Endy10
-        YPAux = Val(ListBox2.Text)
-
-        ListBox2.SelectedIndex = ListBox2.Items.Count - 3 'Fin Hcm    
-        MaxX = Val(ListBox2.Text)
-
-        ListBox2.SelectedIndex = ListBox2.Items.Count - 5 ' no. pontos    
-        LendadIr = Val(ListBox2.Text)
-        ' There are one fewer intervals than points: 1801 points give 1800 steps.
-        NSpacesHO = LendadIr - 1
-        Label9.Text = "Number of points: " & LendadIr
-
-        ListBox2.SelectedIndex = ListBox2.Items.Count - 6 ' ponto/cm-1   
-        StepHO = Val(ListBox2.Text)
-        Label11.Text = "points: " & StepHO & " cm^(-1)"
-
         ListBox2.SelectedIndex = ListBox2.Items.Count - 11 'Magnitude
         ' Only the CM-1 abscissa is accepted, because every scale below is built from wavenumbers.
         If ListBox2.Text <> "CM-1" Then
@@ -103,6 +87,23 @@ Partial Public Class Form5
             GoTo NotEnoughMem
         End If
         ' 41943,04 = 8388608 / 200
+
+        ListBox2.SelectedIndex = ListBox2.Items.Count - 2 'Endy10
+        YPAux = Val(ListBox2.Text)
+
+        ListBox2.SelectedIndex = ListBox2.Items.Count - 3 'Fin Hcm    
+        MaxX = Val(ListBox2.Text)
+
+        ListBox2.SelectedIndex = ListBox2.Items.Count - 5 ' no. pontos    
+        LendadIr = Val(ListBox2.Text)
+        ' There are one fewer intervals than points: 1801 points give 1800 steps.
+        NSpacesHO = LendadIr - 1
+        Label9.Text = "Number of points: " & LendadIr
+
+        ListBox2.SelectedIndex = ListBox2.Items.Count - 6 ' ponto/cm-1   
+        StepHO = Val(ListBox2.Text)
+        Label11.Text = "points: " & StepHO & " cm^(-1)"
+
 
         ListBox2.SelectedIndex = ListBox2.Items.Count - 7
         InicHcm = Val(ListBox2.Text)

@@ -57,6 +57,8 @@ Partial Public Class Form5
 
 
         Dim MensErro As String : MensErro = ""
+        ' A file that cannot be read leaves the number of points of the spectrum already open.
+        Dim PointsBefore As Integer = LendadIr
 
         Me.Text = "Infrared Spectrum: File - (" + CurFileOpenSafe + ")"
         FileOpen(1, CurFileOpen, OpenMode.Binary, OpenAccess.Read)
@@ -253,13 +255,11 @@ Partial Public Class Form5
                     Linha = Mid(Linha, PosAntes + 1, Len(Linha) - PosAntes)
                     i = i + 1
                     If i > LendadIr Then Exit Do
-                    If NUseless < nn2 Then
-                        PosAntes = InStr(1, Linha, " ")
-                        If PosAntes <> 0 Then
-                            VarArr = Mid(Linha, 1, PosAntes - 1)
-                        Else
-                            VarArr = Linha
-                        End If
+                    PosAntes = InStr(1, Linha, " ")
+                    If PosAntes <> 0 Then
+                        VarArr = Mid(Linha, 1, PosAntes - 1)
+                    Else
+                        VarArr = Linha
                     End If
                     If VarArr2 = "1/CM" Then
                         If NoInvert = False Then
@@ -371,6 +371,7 @@ Partial Public Class Form5
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
         Erro = True
+        LendadIr = PointsBefore
         If MensErro = "" Then MensErro = "Something is wrong here!!"
         MensErro = MensErro + vbCrLf + "Try to look in 'File Details'"
         MsgBox(MensErro, MsgBoxStyle.Critical, "Cannot open file!")

@@ -2,6 +2,9 @@ Public Class StartTests
     <Fact>
     Sub TheProgramStartsWithTheDemoSpectrumReadAndItsPeaksCollected()
         UI.Run(Sub()
+                   ' MDIParent1's first timer tick opens the demo spectrum, as at the start.
+                   Forms.MDIParent1.Timer1.Enabled = True
+                   UI.Pump(Function() Not Forms.MDIParent1.Timer1.Enabled)
                    Assert.True(Forms.Form5.Visible)
                    Assert.Equal("Infrared Spectrum: File - (DEMO.SP)", Forms.Form5.Text)
                    Assert.Equal(1801, LendadIr)
