@@ -125,7 +125,8 @@ Partial Public Class Form5
         Me.Label14_6.AutoSize = True
         Me.Label14_6.Location = New System.Drawing.Point(640, 66)
         Me.Label14_6.Name = "Label14_6"
-        Me.Label19.AutoSize = True
+        Me.Label19.Size = New System.Drawing.Size(64, 18)
+        Me.Label19.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.Label19.BackColor = System.Drawing.Color.LightYellow
         Me.Label19.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Label19.Name = "Label19"

@@ -130,8 +130,7 @@ Public Class ReaderTests
                    Assert.Equal(Before, Yir)
                    ' The program goes on: the spectrum is drawn and read out under the mouse.
                    Forms.Form5.GraphIr4Bas()
-                   Dim PictureBox1 As PictureBox = Forms.Form5.PictureBox1
-                   PictureBox1.GetType().GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(PictureBox1, {New MouseEventArgs(MouseButtons.None, 0, 1090, 100, 0)})
+                   UI.Mouse(Forms.Form5.PictureBox1, "MouseMove", 1090, 100)
                    Assert.StartsWith(" X (cm-1) = 4", Forms.Form5.Label1A(3).Text)
                End Sub)
     End Sub

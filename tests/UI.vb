@@ -86,4 +86,27 @@ Friend Module UI
         End Try
         Return String.Join("|", Titles)
     End Function
+
+    ''' <summary>Runs Open, which shows a modal form, and Act once while that form is shown.</summary>
+    Sub During(ByVal Open As Action, ByVal Act As Action)
+        Dim Watch As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Watch.Tick, Sub()
+                                   Watch.Stop()
+                                   Act()
+                               End Sub
+        Watch.Start()
+        Open()
+        Watch.Dispose()
+    End Sub
+
+    ''' <summary>Raises a mouse event on a control, as the mouse over it would.</summary>
+    Sub Mouse(ByVal Target As Control, ByVal EventName As String, Optional ByVal X As Integer = 0, Optional ByVal Y As Integer = 0,
+              Optional ByVal Button As MouseButtons = MouseButtons.None)
+        Dim Handler As Reflection.MethodInfo = GetType(Control).GetMethod("On" & EventName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If EventName = "MouseLeave" OrElse EventName = "DoubleClick" Then
+            Handler.Invoke(Target, {EventArgs.Empty})
+        Else
+            Handler.Invoke(Target, {New MouseEventArgs(Button, 1, X, Y, 0)})
+        End If
+    End Sub
 End Module
