@@ -64,6 +64,9 @@ Partial Friend Class FormPaper
         End Using
     End Sub
     Private Sub ButtonPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrint.Click
+        ' Under Mono the preview leaves its own controller on the document, which would only preview
+        ' the page again; the usual controller sends it to the printer.
+        PrintDocument1.PrintController = New PrintControllerWithStatusDialog(New Drawing.Printing.StandardPrintController())
         PrintDocument1.Print()
         Me.Close()
     End Sub

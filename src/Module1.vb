@@ -117,7 +117,7 @@ Module Module1
     ''' <summary>
     ''' Fixed file name beside the executable, so every copy writes to the same file.
     ''' </summary>
-    Public CurPicAddr As String = My.Application.Info.DirectoryPath & "\CurPic.emf"
+    Public CurPicAddr As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "CurPic.emf")
     Declare Function SetRect Lib "user32" (ByRef lpRect As RECT, ByVal X1 As Integer, ByVal Y1 As Integer,
                                            ByVal X2 As Integer, ByVal Y2 As Integer) As Integer
 
@@ -463,7 +463,7 @@ L0:
         Dim HorizRes, VertRes, LogPxPerInchX, LogPxPerInchY, PhysPxPerMeterX, PhysPxPerMeterY As Integer
 
         HorizRes = GetDeviceCaps(DCScreen, HORZRES)   ' Horizontal width of entire desktop, in pixels.
-        VertRes = GetDeviceCaps(DCScreen, VERTRES)    ' Vertical height of entire desktop, in pixels.
+        VertRes = GetDeviceCaps(DCScreen, Module1.VERTRES)    ' Vertical height of entire desktop, in pixels.
         LogPxPerInchX = GetDeviceCaps(DCScreen, 4)    ' Horizontal physical width of the screen in millimeters.
         LogPxPerInchY = GetDeviceCaps(DCScreen, 6)    ' Vertical physical height of the screen in millimeters.
         PhysPxPerMeterX = GetDeviceCaps(DCScreen, 88)    ' Horizontal resolution, in pixels per logical inch.

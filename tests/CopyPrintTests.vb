@@ -1,0 +1,131 @@
+Imports System.IO
+
+''' <summary>
+''' Form3, the copy/print mode, with Copy through the metafile of the gdi32 stand-in and Print
+''' through FormPaper to the printer stand-in.
+''' </summary>
+Public Class CopyPrintTests
+    ''' <summary>The records of CurPic.emf: their types, and the texts of the text records.</summary>
+    Private Shared Function Records(ByRef Texts As List(Of String)) As List(Of Integer)
+        Dim Data() As Byte = File.ReadAllBytes(CurPicAddr)
+        Dim Types As New List(Of Integer)
+        Texts = New List(Of String)
+        Dim Offset As Integer = 0
+        While Offset < Data.Length
+            Dim Kind As Integer = BitConverter.ToInt32(Data, Offset)
+            Types.Add(Kind)
+            If Kind = 84 Then 'EMR_EXTTEXTOUTW
+                Dim Count As Integer = BitConverter.ToInt32(Data, Offset + 44)
+                Texts.Add(Text.Encoding.Unicode.GetString(Data, Offset + BitConverter.ToInt32(Data, Offset + 48), 2 * Count))
+            End If
+            Offset += BitConverter.ToInt32(Data, Offset + 4)
+        End While
+        Return Types
+    End Function
+
+    Private Shared Function StartCopyMode() As ReadIR3Mod2014.Form3
+        ReaderTests.Choose("DEMO.SP")
+        Forms.Form5.OpenIrFile()
+        Forms.Form5.Button4.PerformClick()
+        UI.Pump()
+        Return Forms.Form3
+    End Function
+
+    <Fact>
+    Sub CopyPrintModeTogglesItsPartsAndGivesForm5Back()
+        UI.Run(Sub()
+                   Dim Copy As ReadIR3Mod2014.Form3 = StartCopyMode()
+                   Assert.True(Copy.Visible)
+                   Assert.False(Forms.MDIParent1.FileMenu.Available)
+                   Assert.Equal(673, Forms.Form5.PictureBox1.Width)
+                   Assert.True(Copy.Command15.Enabled)
+                   For Each Toggle As Button In {Copy.Button5, Copy.Button6, Copy.Button7, Copy.Button8, Copy.Button13, Copy.Button14}
+                       Dim Caption As String = Toggle.Text
+                       Assert.StartsWith("Remove ", Caption)
+                       Toggle.PerformClick()
+                       Assert.Equal(Caption.Replace("Remove", "Replace"), Toggle.Text)
+                       Toggle.PerformClick()
+                       Assert.Equal(Caption, Toggle.Text)
+                   Next
+                   Copy.Button7.PerformClick()
+                   Assert.False(DoFrame)
+                   Copy.Button9.PerformClick()
+                   Assert.Equal("Colorful", Copy.Button9.Text)
+                   Assert.True(BW)
+                   Copy.Button9.PerformClick()
+                   Assert.Equal("Black + White", Copy.Button9.Text)
+                   Copy.Button12.PerformClick()
+                   UI.Pump()
+                   Assert.False(Copy.Visible)
+                   Assert.True(Forms.MDIParent1.FileMenu.Available)
+                   Assert.True(Forms.MDIParent1.HelpMenu.Available)
+                   Assert.Equal(1101, Forms.Form5.PictureBox1.Width)
+                   Assert.Equal(380, Forms.Form5.PictureBox1.Height)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub CopyWritesTheFigureOfTheOpenSpectrumAsAMetafile()
+        UI.Run(Sub()
+                   Dim Copy As ReadIR3Mod2014.Form3 = StartCopyMode()
+                   File.Delete(CurPicAddr)
+                   Copy.Command11.PerformClick()
+                   Dim Texts As List(Of String) = Nothing
+                   Dim WithGrid As List(Of Integer) = Records(Texts)
+                   Assert.Equal(1, WithGrid.First())
+                   Assert.Equal(14, WithGrid.Last())
+                   ' The map mode, then the window and viewport extents, in the same proportions.
+                   Dim Data() As Byte = File.ReadAllBytes(CurPicAddr)
+                   Assert.Equal({17, 9, 11}, {BitConverter.ToInt32(Data, 108), BitConverter.ToInt32(Data, 120), BitConverter.ToInt32(Data, 136)})
+                   Assert.Equal(BitConverter.ToInt32(Data, 128) / BitConverter.ToInt32(Data, 132), BitConverter.ToInt32(Data, 144) / BitConverter.ToInt32(Data, 148), 2)
+                   ' One text a collected peak label, the captions and the credit.
+                   For N As Integer = 1 To NNPCollec
+                       Assert.Contains(CStr(Math.Round(Xir(NPCollec(N)))), Texts)
+                   Next
+                   Assert.Contains(Forms.Form5.Label14_0.Text, Texts)
+                   Assert.Contains("ReadIR3Mod2014 - Example Lab - A. N. Author", Texts)
+                   ' Without the grid and the peak labels, fewer lines and texts are drawn.
+                   Copy.Button5.PerformClick()
+                   Copy.Button14.PerformClick()
+                   Copy.mnuCopy.PerformClick()
+                   Dim Fewer As List(Of String) = Nothing
+                   Dim WithoutGrid As List(Of Integer) = Records(Fewer)
+                   Assert.True(WithoutGrid.Where(Function(K) K = 54).Count() < WithGrid.Where(Function(K) K = 54).Count())
+                   Assert.Equal(Texts.Count - NNPCollec, Fewer.Count)
+                   Copy.mnuExit.PerformClick()
+                   UI.Pump()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub PrintPreviewsAndPrintsThePageOnThePrinter()
+        UI.Run(Sub()
+                   Dim Copy As ReadIR3Mod2014.Form3 = StartCopyMode()
+                   Dim Printed As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+                   Dim Before As Integer = If(Directory.Exists(Printed), Directory.GetFiles(Printed).Length, 0)
+                   Dim Paper As ReadIR3Mod2014.FormPaper = Nothing
+                   UI.During(Sub() Copy.Command15.PerformClick(),
+                             Sub()
+                                 Paper = Forms.FormPaper
+                                 Paper.RadioButtonLetter.Checked = True
+                                 Paper.ButtonPreview.PerformClick()
+                                 Assert.True(Paper.PrintPreviewControl1.Visible)
+                                 Assert.Equal("Letter", Paper.PrintDocument1.DefaultPageSettings.PaperSize.PaperName)
+                                 UI.Pump()
+                                 Paper.ButtonPrint.PerformClick()
+                             End Sub)
+                   Assert.False(Paper.Visible)
+                   ' The printer stand-in writes the page as a PDF.
+                   UI.Pump(Function() Directory.Exists(Printed) AndAlso Directory.GetFiles(Printed).Length > Before)
+                   ' Cancel closes the form and prints nothing.
+                   UI.During(Sub() Copy.mnuPrint.PerformClick(), Sub() Forms.FormPaper.ButtonCancel.PerformClick())
+                   ' Printing needs the graph at its full height.
+                   Copy.Button12.PerformClick()
+                   Forms.Form5.RadioButton2.PerformClick()
+                   Copy = StartCopyMode()
+                   Assert.False(Copy.Command15.Enabled)
+                   Copy.Button12.PerformClick()
+                   Forms.Form5.RadioButton1.PerformClick()
+               End Sub)
+    End Sub
+End Class
