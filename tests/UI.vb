@@ -103,7 +103,7 @@ Friend Module UI
     Sub Mouse(ByVal Target As Control, ByVal EventName As String, Optional ByVal X As Integer = 0, Optional ByVal Y As Integer = 0,
               Optional ByVal Button As MouseButtons = MouseButtons.None)
         Dim Handler As Reflection.MethodInfo = GetType(Control).GetMethod("On" & EventName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        If EventName = "MouseLeave" OrElse EventName = "DoubleClick" Then
+        If EventName = "MouseLeave" OrElse EventName = "DoubleClick" OrElse EventName = "Click" Then
             Handler.Invoke(Target, {EventArgs.Empty})
         Else
             Handler.Invoke(Target, {New MouseEventArgs(Button, 1, X, Y, 0)})
