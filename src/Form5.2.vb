@@ -104,7 +104,6 @@ Partial Public Class Form5
         StepHO = Val(ListBox2.Text)
         Label11.Text = "points: " & StepHO & " cm^(-1)"
 
-
         ListBox2.SelectedIndex = ListBox2.Items.Count - 7
         InicHcm = Val(ListBox2.Text)
         ' For example, a start of 400, a step of 2 and 1801 points give a last point of 400 + 1800

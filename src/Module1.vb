@@ -83,6 +83,7 @@ Module Module1
     Declare Function DeleteObject Lib "gdi32" (ByVal hObject As Integer) As Integer
     Declare Function CreateFont Lib "gdi32" Alias "CreateFontA" (ByVal H As Integer, ByVal W As Integer, ByVal E As Integer, ByVal O As Integer, ByVal p4 As Integer, ByVal I As Integer, ByVal u As Integer, ByVal S As Integer, ByVal C As Integer, ByVal OP As Integer, ByVal CP As Integer, ByVal Q As Integer, ByVal PAF As Integer, ByVal F As String) As Integer
     Declare Function SetTextColor Lib "gdi32" (ByVal hDC As IntPtr, ByVal crColor As Integer) As Integer
+    ' The text goes in only (LPStr): Mono cannot copy the Symbol font's characters back out.
     Declare Function TextOut Lib "gdi32" Alias "TextOutA" (ByVal hDC As IntPtr, ByVal X As Integer, ByVal Y As Integer, <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpString As String, ByVal nCount As Integer) As Integer
     Declare Function SetPixel Lib "gdi32" (ByVal hDC As IntPtr, ByVal X As Integer, ByVal Y As Integer, ByVal crColor As Integer) As Integer
     Declare Function GetDeviceCaps Lib "gdi32" (ByVal hDC As IntPtr, ByVal nIndex As Integer) As Integer

@@ -27,7 +27,7 @@ typedef struct { int type; uint32_t data[23]; int size; } GdiObject;
 static GdiObject objects[MAX_OBJ];
 
 typedef struct {
-    int used, metafile;
+    int used;
     int pen, font;                 /* selected objects (global handles or stock values) */
     int emf_index[MAX_OBJ];        /* EMF object table index of each global handle, 0 if none */
     int next_index;
@@ -42,7 +42,7 @@ static int clipboard_format, clipboard_data;
 
 static DeviceContext *metafile_dc(int hdc) {
     int i = hdc - DC_BASE;
-    if (i < 0 || i >= MAX_DC || !dcs[i].used || !dcs[i].metafile) return NULL;
+    if (i < 0 || i >= MAX_DC || !dcs[i].used) return NULL;
     return &dcs[i];
 }
 
@@ -75,7 +75,7 @@ static int new_dc(void) {
     for (int i = 0; i < MAX_DC; i++) {
         if (!dcs[i].used) {
             memset(&dcs[i], 0, sizeof dcs[i]);
-            dcs[i].used = 1; dcs[i].metafile = 1;
+            dcs[i].used = 1;
             dcs[i].pen = STOCK_PEN; dcs[i].font = STOCK_FONT; dcs[i].next_index = 1;
             return DC_BASE + i;
         }
@@ -136,38 +136,35 @@ int CreateFontA(int h, int w, int esc, int orient, int weight, int italic, int u
 }
 
 int SelectObject(int hdc, int obj) {
-    int i = hdc - DC_BASE;
-    if (i < 0 || i >= MAX_DC || !dcs[i].used) return 0;
-    DeviceContext *d = &dcs[i];
+    DeviceContext *d = metafile_dc(hdc);
+    if (!d) return 0;
     int is_stock = obj < 0, type;
     if (is_stock) type = (obj == STOCK_FONT) ? OBJ_FONT : OBJ_PEN;
     else if (obj > 0 && obj < MAX_OBJ && objects[obj].type != OBJ_NONE) type = objects[obj].type;
     else return 0;
     int previous = (type == OBJ_PEN) ? d->pen : d->font;
     if (type == OBJ_PEN) d->pen = obj; else d->font = obj;
-    if (d->metafile) {
-        uint32_t index;
-        if (is_stock) index = (uint32_t)obj;
-        else {
-            if (!d->emf_index[obj]) {
-                d->emf_index[obj] = d->next_index++;
-                uint32_t words[24];
-                words[0] = d->emf_index[obj];
-                memcpy(words + 1, objects[obj].data, 4 * (size_t)objects[obj].size);
-                /* EMR_CREATEPEN or EMR_EXTCREATEFONTINDIRECTW */
-                record(d, type == OBJ_PEN ? 38 : 82, words, 1 + objects[obj].size);
-            }
-            index = d->emf_index[obj];
+    uint32_t index;
+    if (is_stock) index = (uint32_t)obj;
+    else {
+        if (!d->emf_index[obj]) {
+            d->emf_index[obj] = d->next_index++;
+            uint32_t words[24];
+            words[0] = d->emf_index[obj];
+            memcpy(words + 1, objects[obj].data, 4 * (size_t)objects[obj].size);
+            /* EMR_CREATEPEN or EMR_EXTCREATEFONTINDIRECTW */
+            record(d, type == OBJ_PEN ? 38 : 82, words, 1 + objects[obj].size);
         }
-        record(d, 37, &index, 1); /* EMR_SELECTOBJECT */
+        index = d->emf_index[obj];
     }
+    record(d, 37, &index, 1); /* EMR_SELECTOBJECT */
     return previous;
 }
 
 int DeleteObject(int obj) {
     if (obj <= 0 || obj >= MAX_OBJ || objects[obj].type == OBJ_NONE) return 0;
     for (int i = 0; i < MAX_DC; i++) {
-        if (dcs[i].used && dcs[i].metafile && dcs[i].emf_index[obj]) {
+        if (dcs[i].used && dcs[i].emf_index[obj]) {
             uint32_t index = dcs[i].emf_index[obj];
             record(&dcs[i], 40, &index, 1); /* EMR_DELETEOBJECT */
             dcs[i].emf_index[obj] = 0;
