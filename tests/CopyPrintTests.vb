@@ -24,8 +24,7 @@ Public Class CopyPrintTests
     End Function
 
     Private Shared Function StartCopyMode() As ReadIR3Mod2014.Form3
-        ReaderTests.Choose("DEMO.SP")
-        Forms.Form5.OpenIrFile()
+        Form5Tests.OpenDemo()
         Forms.Form5.Button4.PerformClick()
         UI.Pump()
         Return Forms.Form3

@@ -2,7 +2,7 @@
 ''' The jobs of Form5, each from its control, on the demo spectrum.
 ''' </summary>
 Public Class Form5Tests
-    Private Shared Sub OpenDemo()
+    Friend Shared Sub OpenDemo()
         ReaderTests.Choose("DEMO.SP")
         Forms.Form5.OpenIrFile()
     End Sub

@@ -31,7 +31,7 @@ Public Class HelpTests
                    Forms.MDIParent1.HowToFindAndModifyTheExamplesFolderToolStripMenuItem.PerformClick()
                    Dim Help As ReadIR3Mod2014.Form8 = Forms.Form8
                    Assert.Contains("'Examples' folder", Help.Label1.Text)
-                   Assert.Equal(Path.GetDirectoryName(GetType(HelpTests).Assembly.Location), Help.Label2.Text)
+                   Assert.Equal(ReaderTests.Folder(), Help.Label2.Text)
                    Help.Button1.PerformClick()
                    Assert.Equal(Help.Label2.Text, Clipboard.GetText())
                    Help.Button2.PerformClick()

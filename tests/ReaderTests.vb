@@ -4,7 +4,7 @@ Imports System.IO
 ''' The readers, called as MDIParent1.OpenFile calls them once a file is chosen.
 ''' </summary>
 Public Class ReaderTests
-    Private Shared Function Folder() As String
+    Friend Shared Function Folder() As String
         Return Path.GetDirectoryName(GetType(ReaderTests).Assembly.Location)
     End Function
 
@@ -120,8 +120,7 @@ Public Class ReaderTests
     ''' <summary>Opens a file that can't be read, after the demo spectrum, and checks that the demo stays.</summary>
     Private Shared Sub CannotOpen(ByVal Name As String, ByVal Read As Action)
         UI.Run(Sub()
-                   Choose("DEMO.SP")
-                   Forms.Form5.OpenIrFile()
+                   Form5Tests.OpenDemo()
                    Dim Before() As Integer = CType(Yir.Clone(), Integer())
                    Choose(Name)
                    Assert.Equal("Cannot open file!", UI.Answering(DialogResult.OK, Read))
