@@ -94,8 +94,9 @@ Partial Public Class Form5
         StepIr = 1
         ListBox1.Items.Clear()
         ' Only the first 80 lines are scanned for header fields. If ##XYDATA is not among them,
-        ' IR3Format stays False and the file is rejected.
+        ' or the file ends before it, IR3Format stays False and the file is rejected.
         For n = 0 To 79
+            If EOF(1) Then Exit For
             Qualquer = LineInput(1)
             ListBox2.Items.Add(Qualquer)
             If Mid(Qualquer, 1, 8) = "##XYDATA" Then

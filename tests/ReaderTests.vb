@@ -147,5 +147,7 @@ Public Class ReaderTests
     <Fact>
     Sub AJCampFileWithoutXYDataInItsFirst80LinesCannotBeOpened()
         CannotOpen("data/NoXYData.dx", Sub() Forms.Form5.OpenIrFileJCamp())
+        ' A file shorter than 80 lines must not be read past its end.
+        CannotOpen("data/EndsBeforeXYData.dx", Sub() Forms.Form5.OpenIrFileJCamp())
     End Sub
 End Class
