@@ -4,7 +4,12 @@
  * - A window device context (GetDC) is the plain stand-in for the screen renderer: drawing on it
  *   succeeds and draws nothing.
  * - A metafile device context (CreateEnhMetaFileA .. CloseEnhMetaFile) records the drawing calls
- *   made on it as EMF records and writes a valid EMF file at the path it was given.
+ *   made on it as EMF records and writes a valid EMF file at the path it was given. It applies the
+ *   MM_ANISOTROPIC window-to-viewport mapping itself and records device coordinates, with no mapping
+ *   records: that is the fewest lines that make every reader place the figure alike, since Mono's
+ *   player (libgdiplus) swaps the window extent's x and y and ignores the viewport extent. For that
+ *   player the header stops after its first extension (100 bytes) and each pen also carries its
+ *   colour as 0x00RRGGBB in lopnWidth.y, the field it takes the colour from; others ignore it.
  * - The clipboard keeps the last handle given to SetClipboardData, for this process only.
  * Handles are small positive numbers, so they fit an Integer. Strings arrive as UTF-8 (Mono's
  * marshalling of ANSI strings); a count given with a string counts characters. */
@@ -31,6 +36,7 @@ typedef struct {
     int pen, font;                 /* selected objects (global handles or stock values) */
     int emf_index[MAX_OBJ];        /* EMF object table index of each global handle, 0 if none */
     int next_index;
+    int mode; int32_t window[2], viewport[2]; /* map mode and extents, set by the program */
     unsigned char *buf; size_t len, cap; int records;
     int32_t frame[4];              /* 0.01 mm, as given to CreateEnhMetaFileA */
     int32_t bounds[4]; int have_bounds;
@@ -71,12 +77,19 @@ static void grow_bounds(DeviceContext *d, int x, int y) {
     if (y > d->bounds[3]) d->bounds[3] = y;
 }
 
+/* Logical to device units along axis 0 (x) or 1 (y); only MM_ANISOTROPIC (8) scales. */
+static int to_device(DeviceContext *d, int axis, int v) {
+    if (d->mode != 8 || d->window[axis] == 0) return v;
+    return (int)((double)v * d->viewport[axis] / d->window[axis] + (v < 0 ? -0.5 : 0.5));
+}
+
 static int new_dc(void) {
     for (int i = 0; i < MAX_DC; i++) {
         if (!dcs[i].used) {
             memset(&dcs[i], 0, sizeof dcs[i]);
             dcs[i].used = 1;
             dcs[i].pen = STOCK_PEN; dcs[i].font = STOCK_FONT; dcs[i].next_index = 1;
+            dcs[i].window[0] = dcs[i].window[1] = dcs[i].viewport[0] = dcs[i].viewport[1] = 1;
             return DC_BASE + i;
         }
     }
@@ -120,7 +133,8 @@ int GetDeviceCaps(int hdc, int index) {
 
 /* ---- gdi32: objects ---- */
 int CreatePen(int style, int width, int color) {
-    uint32_t logpen[4] = { (uint32_t)style, (uint32_t)width, 0, (uint32_t)color };
+    uint32_t rgb = (color & 0xFF) << 16 | (color & 0xFF00) | (color >> 16 & 0xFF);
+    uint32_t logpen[4] = { (uint32_t)style, (uint32_t)width, rgb, (uint32_t)color };
     return new_object(OBJ_PEN, logpen, 4);
 }
 
@@ -152,6 +166,7 @@ int SelectObject(int hdc, int obj) {
             uint32_t words[24];
             words[0] = d->emf_index[obj];
             memcpy(words + 1, objects[obj].data, 4 * (size_t)objects[obj].size);
+            if (type == OBJ_FONT) { words[1] = to_device(d, 1, (int)words[1]); words[2] = to_device(d, 0, (int)words[2]); }
             /* EMR_CREATEPEN or EMR_EXTCREATEFONTINDIRECTW */
             record(d, type == OBJ_PEN ? 38 : 82, words, 1 + objects[obj].size);
         }
@@ -178,19 +193,31 @@ int DeleteObject(int obj) {
 int MoveToEx(int hdc, int x, int y, int32_t *previous) {
     DeviceContext *d = metafile_dc(hdc);
     (void)previous;
-    if (d) { uint32_t w[2] = { (uint32_t)x, (uint32_t)y }; record(d, 27, w, 2); grow_bounds(d, x, y); }
+    if (d) {
+        x = to_device(d, 0, x); y = to_device(d, 1, y);
+        uint32_t w[2] = { (uint32_t)x, (uint32_t)y };
+        record(d, 27, w, 2); grow_bounds(d, x, y);
+    }
     return 1;
 }
 
 int LineTo(int hdc, int x, int y) {
     DeviceContext *d = metafile_dc(hdc);
-    if (d) { uint32_t w[2] = { (uint32_t)x, (uint32_t)y }; record(d, 54, w, 2); grow_bounds(d, x, y); }
+    if (d) {
+        x = to_device(d, 0, x); y = to_device(d, 1, y);
+        uint32_t w[2] = { (uint32_t)x, (uint32_t)y };
+        record(d, 54, w, 2); grow_bounds(d, x, y);
+    }
     return 1;
 }
 
 int SetPixel(int hdc, int x, int y, int color) {
     DeviceContext *d = metafile_dc(hdc);
-    if (d) { uint32_t w[3] = { (uint32_t)x, (uint32_t)y, (uint32_t)color }; record(d, 15, w, 3); grow_bounds(d, x, y); }
+    if (d) {
+        x = to_device(d, 0, x); y = to_device(d, 1, y);
+        uint32_t w[3] = { (uint32_t)x, (uint32_t)y, (uint32_t)color };
+        record(d, 15, w, 3); grow_bounds(d, x, y);
+    }
     return color;
 }
 
@@ -201,15 +228,17 @@ static int set_state(int hdc, uint32_t type, int value) {
 }
 int SetTextColor(int hdc, int color) { set_state(hdc, 24, color); return 0; }
 int SetBkMode(int hdc, int mode) { set_state(hdc, 18, mode); return 2; }
-int SetMapMode(int hdc, int mode) { set_state(hdc, 17, mode); return 1; }
+int SetMapMode(int hdc, int mode) { DeviceContext *d = metafile_dc(hdc); if (d) d->mode = mode; return 1; }
 
-static int set_extent(int hdc, uint32_t type, int x, int y) {
+static int set_extent(int32_t *extent, int x, int y) { extent[0] = x; extent[1] = y; return 1; }
+int SetWindowExtEx(int hdc, int x, int y, int unused) {
     DeviceContext *d = metafile_dc(hdc);
-    if (d) { uint32_t w[2] = { (uint32_t)x, (uint32_t)y }; record(d, type, w, 2); }
-    return 1;
+    (void)unused; return d ? set_extent(d->window, x, y) : 1;
 }
-int SetWindowExtEx(int hdc, int x, int y, int unused) { (void)unused; return set_extent(hdc, 9, x, y); }
-int SetViewportExtEx(int hdc, int x, int y, int unused) { (void)unused; return set_extent(hdc, 11, x, y); }
+int SetViewportExtEx(int hdc, int x, int y, int unused) {
+    DeviceContext *d = metafile_dc(hdc);
+    (void)unused; return d ? set_extent(d->viewport, x, y) : 1;
+}
 
 /* Decodes up to count characters of UTF-8 into UTF-16; returns how many were written. */
 static int utf8_to_utf16(const char *s, int count, uint16_t *out) {
@@ -230,11 +259,12 @@ int TextOutA(int hdc, int x, int y, const char *text, int count) {
     uint16_t *wide = calloc((size_t)count + 2, 2);
     int n = utf8_to_utf16(text, count, wide);
     int text_words = (n * 2 + 3) / 4;
-    int cell = 6;   /* advance of one character in the Dx array, in logical units */
+    int cell = 6;   /* advance of one character in the Dx array, in device units */
     if (d->font > 0 && objects[d->font].type == OBJ_FONT) {
-        int h = (int)objects[d->font].data[0];
+        int h = to_device(d, 1, (int)objects[d->font].data[0]);
         cell = (h < 0 ? -h : h) / 2 + 1;
     }
+    x = to_device(d, 0, x); y = to_device(d, 1, y);
     /* EMR_EXTTEXTOUTW: bounds, graphics mode, scales, then EMRTEXT, the string and the Dx array. */
     int head = 17, total = head + text_words + n;
     uint32_t *w = calloc((size_t)total, 4);
@@ -273,22 +303,21 @@ int CloseEnhMetaFile(int hdc) {
     if (!d) return 0;
     uint32_t eof[3] = { 0, 16, 20 };  /* no palette; nSizeLast */
     record(d, 14, eof, 3);
-    uint32_t h[27] = { 0 };           /* ENHMETAHEADER with its two extensions: 108 bytes */
-    h[0] = 1; h[1] = 108;
+    uint32_t h[25] = { 0 };           /* ENHMETAHEADER with its first extension: 100 bytes */
+    h[0] = 1; h[1] = 100;
     if (d->have_bounds) memcpy(&h[2], d->bounds, 16);
     memcpy(&h[6], d->frame, 16);
     h[10] = 0x464D4520;               /* " EMF" */
     h[11] = 0x10000;
-    h[12] = 108 + (uint32_t)d->len;
+    h[12] = 100 + (uint32_t)d->len;
     h[13] = (uint32_t)d->records + 1;
     h[14] = (uint32_t)d->next_index;  /* nHandles: table size including index 0 */
     h[18] = GetDeviceCaps(0, 8); h[19] = GetDeviceCaps(0, 10);
     h[20] = GetDeviceCaps(0, 4); h[21] = GetDeviceCaps(0, 6);
-    h[25] = h[20] * 1000; h[26] = h[21] * 1000;
     int ok = 0;
     FILE *f = fopen(d->path, "wb");
     if (f) {
-        ok = fwrite(h, 4, 27, f) == 27 && fwrite(d->buf, 1, d->len, f) == d->len;
+        ok = fwrite(h, 4, 25, f) == 25 && fwrite(d->buf, 1, d->len, f) == d->len;
         ok = (fclose(f) == 0) && ok;
     }
     free(d->buf);

@@ -73,10 +73,10 @@ Public Class CopyPrintTests
                    Dim WithGrid As List(Of Integer) = Records(Texts)
                    Assert.Equal(1, WithGrid.First())
                    Assert.Equal(14, WithGrid.Last())
-                   ' The map mode, then the window and viewport extents, in the same proportions.
+                   ' The figure, mapped to device units, reaches down most of the height of Form3's picture.
                    Dim Data() As Byte = File.ReadAllBytes(CurPicAddr)
-                   Assert.Equal({17, 9, 11}, {BitConverter.ToInt32(Data, 108), BitConverter.ToInt32(Data, 120), BitConverter.ToInt32(Data, 136)})
-                   Assert.Equal(BitConverter.ToInt32(Data, 128) / BitConverter.ToInt32(Data, 132), BitConverter.ToInt32(Data, 144) / BitConverter.ToInt32(Data, 148), 2)
+                   Dim Height As Integer = Copy.PictureBox2.ClientSize.Height
+                   Assert.InRange(BitConverter.ToInt32(Data, 20) - BitConverter.ToInt32(Data, 12), 0.9 * Height, Height)
                    ' One text a collected peak label, the captions and the credit.
                    For N As Integer = 1 To NNPCollec
                        Assert.Contains(CStr(Math.Round(Xir(NPCollec(N)))), Texts)
@@ -116,6 +116,20 @@ Public Class CopyPrintTests
                    Assert.False(Paper.Visible)
                    ' The printer stand-in writes the page as a PDF.
                    UI.Pump(Function() Directory.Exists(Printed) AndAlso Directory.GetFiles(Printed).Length > Before)
+                   ' The figure, drawn the way PrintPage draws it, shows on the page, with the curve in its colour.
+                   Using Figure As New Imaging.Metafile(CurPicAddr), Page As New Bitmap(850, 1100)
+                       Using Paint As Graphics = Graphics.FromImage(Page)
+                           Paint.Clear(Color.White)
+                           Paint.DrawImage(Figure, New Rectangle(100, 100, 650, 900))
+                       End Using
+                       Dim Colours As New HashSet(Of Integer)
+                       For X As Integer = 0 To Page.Width - 1
+                           For Y As Integer = 0 To Page.Height - 1
+                               Colours.Add(Page.GetPixel(X, Y).ToArgb())
+                           Next
+                       Next
+                       Assert.Contains(Color.FromArgb(192, 0, 0).ToArgb(), Colours)
+                   End Using
                    ' Cancel closes the form and prints nothing.
                    UI.During(Sub() Copy.mnuPrint.PerformClick(), Sub() Forms.FormPaper.ButtonCancel.PerformClick())
                    ' Printing needs the graph at its full height.
