@@ -36,7 +36,7 @@ typedef struct {
     int pen, font;                 /* selected objects (global handles or stock values) */
     int emf_index[MAX_OBJ];        /* EMF object table index of each global handle, 0 if none */
     int next_index;
-    int mode; int32_t window[2], viewport[2]; /* map mode and extents, set by the program */
+    int mode; int32_t extent[2][2];  /* map mode; window [0] and viewport [1] extents (x, y) */
     unsigned char *buf; size_t len, cap; int records;
     int32_t frame[4];              /* 0.01 mm, as given to CreateEnhMetaFileA */
     int32_t bounds[4]; int have_bounds;
@@ -79,8 +79,8 @@ static void grow_bounds(DeviceContext *d, int x, int y) {
 
 /* Logical to device units along axis 0 (x) or 1 (y); only MM_ANISOTROPIC (8) scales. */
 static int to_device(DeviceContext *d, int axis, int v) {
-    if (d->mode != 8 || d->window[axis] == 0) return v;
-    return (int)((double)v * d->viewport[axis] / d->window[axis] + (v < 0 ? -0.5 : 0.5));
+    if (d->mode != 8 || d->extent[0][axis] == 0) return v;
+    return (int)((double)v * d->extent[1][axis] / d->extent[0][axis] + (v < 0 ? -0.5 : 0.5));
 }
 
 static int new_dc(void) {
@@ -89,7 +89,7 @@ static int new_dc(void) {
             memset(&dcs[i], 0, sizeof dcs[i]);
             dcs[i].used = 1;
             dcs[i].pen = STOCK_PEN; dcs[i].font = STOCK_FONT; dcs[i].next_index = 1;
-            dcs[i].window[0] = dcs[i].window[1] = dcs[i].viewport[0] = dcs[i].viewport[1] = 1;
+            dcs[i].extent[0][0] = dcs[i].extent[0][1] = dcs[i].extent[1][0] = dcs[i].extent[1][1] = 1;
             return DC_BASE + i;
         }
     }
@@ -190,36 +190,18 @@ int DeleteObject(int obj) {
 }
 
 /* ---- gdi32: drawing; only a metafile DC records anything ---- */
-int MoveToEx(int hdc, int x, int y, int32_t *previous) {
+/* A record at one point, mapped to device units, with n further words (0 or 1). */
+static void record_point(int hdc, uint32_t type, int x, int y, int n, uint32_t word) {
     DeviceContext *d = metafile_dc(hdc);
-    (void)previous;
-    if (d) {
-        x = to_device(d, 0, x); y = to_device(d, 1, y);
-        uint32_t w[2] = { (uint32_t)x, (uint32_t)y };
-        record(d, 27, w, 2); grow_bounds(d, x, y);
-    }
-    return 1;
+    if (!d) return;
+    x = to_device(d, 0, x); y = to_device(d, 1, y);
+    uint32_t w[3] = { (uint32_t)x, (uint32_t)y, word };
+    record(d, type, w, 2 + n);
+    grow_bounds(d, x, y);
 }
-
-int LineTo(int hdc, int x, int y) {
-    DeviceContext *d = metafile_dc(hdc);
-    if (d) {
-        x = to_device(d, 0, x); y = to_device(d, 1, y);
-        uint32_t w[2] = { (uint32_t)x, (uint32_t)y };
-        record(d, 54, w, 2); grow_bounds(d, x, y);
-    }
-    return 1;
-}
-
-int SetPixel(int hdc, int x, int y, int color) {
-    DeviceContext *d = metafile_dc(hdc);
-    if (d) {
-        x = to_device(d, 0, x); y = to_device(d, 1, y);
-        uint32_t w[3] = { (uint32_t)x, (uint32_t)y, (uint32_t)color };
-        record(d, 15, w, 3); grow_bounds(d, x, y);
-    }
-    return color;
-}
+int MoveToEx(int hdc, int x, int y, int32_t *previous) { (void)previous; record_point(hdc, 27, x, y, 0, 0); return 1; }
+int LineTo(int hdc, int x, int y) { record_point(hdc, 54, x, y, 0, 0); return 1; }
+int SetPixel(int hdc, int x, int y, int color) { record_point(hdc, 15, x, y, 1, (uint32_t)color); return color; }
 
 static int set_state(int hdc, uint32_t type, int value) {
     DeviceContext *d = metafile_dc(hdc);
@@ -230,15 +212,13 @@ int SetTextColor(int hdc, int color) { set_state(hdc, 24, color); return 0; }
 int SetBkMode(int hdc, int mode) { set_state(hdc, 18, mode); return 2; }
 int SetMapMode(int hdc, int mode) { DeviceContext *d = metafile_dc(hdc); if (d) d->mode = mode; return 1; }
 
-static int set_extent(int32_t *extent, int x, int y) { extent[0] = x; extent[1] = y; return 1; }
-int SetWindowExtEx(int hdc, int x, int y, int unused) {
+static int set_extent(int hdc, int which, int x, int y) {
     DeviceContext *d = metafile_dc(hdc);
-    (void)unused; return d ? set_extent(d->window, x, y) : 1;
+    if (d) { d->extent[which][0] = x; d->extent[which][1] = y; }
+    return 1;
 }
-int SetViewportExtEx(int hdc, int x, int y, int unused) {
-    DeviceContext *d = metafile_dc(hdc);
-    (void)unused; return d ? set_extent(d->viewport, x, y) : 1;
-}
+int SetWindowExtEx(int hdc, int x, int y, int unused) { (void)unused; return set_extent(hdc, 0, x, y); }
+int SetViewportExtEx(int hdc, int x, int y, int unused) { (void)unused; return set_extent(hdc, 1, x, y); }
 
 /* Decodes up to count characters of UTF-8 into UTF-16; returns how many were written. */
 static int utf8_to_utf16(const char *s, int count, uint16_t *out) {
