@@ -48,7 +48,8 @@ Partial Public Class Form5
         FirstTime = True
         ScChg = True
         ' This is the same scale constant as in the PRN reader. Y values are kept multiplied by
-        ' it.
+        ' it. A file that cannot be read gives the open spectrum's scale back.
+        Dim DivTBefore As Double = DivT
         DivT = 41943.04
 
         For i = 0 To 6
@@ -329,7 +330,8 @@ Partial Public Class Form5
                 ' For example, 400 + 1800 * 2 = 4000 for 1801 points with a step of 2.
                 FinHcm = InicHcm + NSpacesHO * StepHO
             Else
-                FinHcm = 10000.0# / UltX
+                ' The end is the other end of the file from the one InicHcm was taken from.
+                FinHcm = 10000.0# / If(NoInvert, UltX, PrimX)
             End If
             InicHmu = 10000.0# / InicHcm
             FinHmu = 10000.0# / FinHcm
@@ -372,7 +374,7 @@ Partial Public Class Form5
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
         Erro = True
-        LendadIr = PointsBefore
+        LendadIr = PointsBefore : DivT = DivTBefore
         If MensErro = "" Then MensErro = "Something is wrong here!!"
         MensErro = MensErro + vbCrLf + "Try to look in 'File Details'"
         MsgBox(MensErro, MsgBoxStyle.Critical, "Cannot open file!")
@@ -382,11 +384,12 @@ Partial Public Class Form5
 
     Sub ReadingPRN() ' read indata from fIle
         ReadFilePRN()
+        ' The graph is drawn only when reading succeeded.
         If Erro Then
             Erro = False
+        Else
+            Call GraphIr4Bas()
         End If
-        ' Drawing runs whether or not reading failed.
-        Call GraphIr4Bas()
     End Sub
 
     Sub ReadFilePRN() 'read indata from file
@@ -397,6 +400,8 @@ Partial Public Class Form5
 
         Dim Afirst As Single, Allfirst As Single, AuxleSY1 As Single, AuxleSY0 As Single
         Dim AuxYirmin As Double, AuxYirmax As Double
+        ' A file that cannot be read leaves the spectrum already open.
+        Dim PointsBefore As Integer = LendadIr, XirBefore() As Single = Xir, YirBefore() As Integer = Yir, DivTBefore As Double = DivT
 
         Carregando = True
         Erro = False
@@ -425,7 +430,7 @@ Partial Public Class Form5
 
         ' These seeds are replaced by the first points. If every value is negative, Yirmax stays
         ' 0.
-        Yirmin = 100000
+        Yirmin = Integer.MaxValue
         Yirmax = 0
 
         For n = 1 To LendadIr
@@ -491,9 +496,14 @@ Partial Public Class Form5
         End If
         Exit Sub
 
-' Any runtime error while reading lands here. Only the file is closed, and Erro stays False.
+' Any runtime error while reading lands here: the file is closed, the open spectrum given back
+' and the file rejected, as the other readers do.
 Label1:  'rotina para o erro programado.
         FileClose(1)
+        Erro = True
+        LendadIr = PointsBefore : Xir = XirBefore : Yir = YirBefore : DivT = DivTBefore
+        Label9.Text = "Number of points: " & LendadIr
+        MsgBox("Cannot open!" + vbCrLf + "This file is corrupted," + vbCrLf + "or has unsupported format.", MsgBoxStyle.Critical, "Cannot open file!")
     End Sub
 
     Sub OpenIrFile()

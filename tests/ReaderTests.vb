@@ -96,6 +96,11 @@ Public Class ReaderTests
                    Next
                    Assert.Equal(4000.0, InicHcm, 6)
                    Assert.Equal(400.0, FinHcm, 6)
+                   ' A file whose X runs down from 25 um spans the same range.
+                   Choose("data/DescendingMicrometres.jdx")
+                   Forms.Form5.OpenIrFileJCamp()
+                   Assert.Equal(4000.0, InicHcm, 6)
+                   Assert.Equal(400.0, FinHcm, 6)
                End Sub)
     End Sub
 
@@ -114,6 +119,10 @@ Public Class ReaderTests
                    Dim Lowest As Double = Lines.Min(Function(L) Double.Parse(L.Split(vbTab)(1), Globalization.CultureInfo.InvariantCulture))
                    Assert.Equal(Int(Lowest / 10) * 10 + If(Lowest Mod 10 >= 5, 5, 0), Ybott0)
                    Assert.Equal(760.0!, Xir(NPCollec(1)))
+                   ' Every value of this file lies above 2.4 %T; the scale still reaches down to the lowest.
+                   Choose("data/HighTransmittance.prn")
+                   Forms.Form5.ReadingPRN()
+                   Assert.Equal(45.0!, Ybott0)
                End Sub)
     End Sub
 
@@ -149,5 +158,25 @@ Public Class ReaderTests
         CannotOpen("data/NoXYData.dx", Sub() Forms.Form5.OpenIrFileJCamp())
         ' A file shorter than 80 lines must not be read past its end.
         CannotOpen("data/EndsBeforeXYData.dx", Sub() Forms.Form5.OpenIrFileJCamp())
+    End Sub
+
+    <Fact>
+    Sub APrnFileWithASingleLineCannotBeOpened()
+        CannotOpen("data/OneLine.prn", Sub() Forms.Form5.ReadingPRN())
+    End Sub
+
+    <Fact>
+    Sub AFileThatCannotBeOpenedLeavesTheScaleOfAnAbsorbanceSpectrum()
+        UI.Run(Sub()
+                   Choose("Examples/Acetone_ABS.sp")
+                   Forms.Form5.OpenIrFile()
+                   Dim Shown As Double = Yir(1) / DivT
+                   Choose("data/NoXYData.dx")
+                   UI.Answering(DialogResult.OK, Sub() Forms.Form5.OpenIrFileJCamp())
+                   Assert.Equal(Shown, Yir(1) / DivT)
+                   Choose("data/OneLine.prn")
+                   UI.Answering(DialogResult.OK, Sub() Forms.Form5.ReadingPRN())
+                   Assert.Equal(Shown, Yir(1) / DivT)
+               End Sub)
     End Sub
 End Class
