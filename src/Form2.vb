@@ -46,6 +46,7 @@ Friend Class Form2
 
         For I As Integer = 0 To 6
             TextBox1A(I).Text = Form5.Label14A(I).Text
+            CheckBox1A(I).Checked = Form5.Label14A(I).Visible
 
         Next
 

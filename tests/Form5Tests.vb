@@ -240,6 +240,11 @@ Public Class Form5Tests
                    Assert.Equal("Sample prep. as: film", F.Label14A(3).Text)
                    Assert.False(F.Label14A(5).Visible)
                    Assert.True(F.Label14A(4).Visible)
+                   ' Opened again, Form2 shows the hidden line unchecked, and OK keeps it hidden.
+                   UI.Mouse(F.Label14_0, "DoubleClick")
+                   Assert.False(Forms.Form2.CheckBox1_5.Checked)
+                   Forms.Form2.Command1.PerformClick()
+                   Assert.False(F.Label14A(5).Visible)
                    F.Label14A(5).Visible = True
                End Sub)
     End Sub
