@@ -208,7 +208,7 @@ Friend Class Form3
 			' 500 = 305.6.
 			R(j, HScaleMode, XScale).Top = VScFac * (PkLbl(j, HScaleMode, XScale).Top - Form5.PictureBox1.Top)
 			R(j, HScaleMode, XScale).Left_Renamed = HScFac * (PkLbl(j, HScaleMode, XScale).Left - Form5.PictureBox1.Left) + Escala
-			R(j, HScaleMode, XScale).Right_Renamed = PkLbl(j, HScaleMode, XScale).Left - Form5.PictureBox1.Left + Escala + PkLbl(j, HScaleMode, XScale).Width
+			R(j, HScaleMode, XScale).Right_Renamed = HScFac * (PkLbl(j, HScaleMode, XScale).Left - Form5.PictureBox1.Left) + Escala + PkLbl(j, HScaleMode, XScale).Width
 			R(j, HScaleMode, XScale).Bottom = VScFac * (PkLbl(j, HScaleMode, XScale).Top - Form5.PictureBox1.Top) + PkLbl(j, HScaleMode, XScale).Height
 		Next j
 
@@ -340,7 +340,8 @@ Friend Class Form3
 		EmptyClipboard()
 		hMeta = SetClipboardData(CF_ENHMETAFILE, hMDC)
 		r = CloseClipboard
-		DeleteObject(hMeta)
+		' Once set, the metafile belongs to the clipboard; only one it refused is still ours.
+		If hMeta = IntPtr.Zero Then DeleteEnhMetaFile(hMDC)
 	End Sub
 
 	Public Sub mnuExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuExit.Click

@@ -172,8 +172,8 @@ Module Module1
         '(Lg, Tg) is the top-left window origin in pixels; (Wg, Hg) the window lengths in pixels.
         '(L,T): actual picture coordinates.
         Dim gpBas As System.Drawing.Graphics 'Defines pen for drawing in BasPic
-        Dim myPenGray As New System.Drawing.Pen(New SolidBrush(Form5.Label5.BackColor))
-        Dim myPenRed As New Pen(New SolidBrush(Form5.Label4.BackColor))
+        Dim myPenGray As New System.Drawing.Pen(Form5.Label5.BackColor)
+        Dim myPenRed As New Pen(Form5.Label4.BackColor)
         Dim n, L, T As Integer
 
         gpBas = Graphics.FromImage(BitPic) 'Allocates image we will work on
@@ -294,6 +294,9 @@ Module Module1
             gpBas.DrawLine(myPenRed, L, Tg, L, Tg + Hg)
         Next 'n
 L2:
+        If gpBas IsNot Nothing Then gpBas.Dispose()
+        myPenGray.Dispose()
+        myPenRed.Dispose()
     End Sub 'HVGrid
 
 
@@ -310,7 +313,7 @@ L2:
         On Error GoTo L0
 
         gpGraf = Graphics.FromImage(BitPic)
-        myPen = New System.Drawing.Pen(New SolidBrush(System.Drawing.ColorTranslator.FromWin32(RGB(192, 0, 0))))
+        myPen = New System.Drawing.Pen(System.Drawing.ColorTranslator.FromWin32(RGB(192, 0, 0)))
 
         'Calculate First pt, if there is a line join it to pt specified by InicN  ..............................First Pt
         T = Tg + (Hg / (Ytop - Ybott)) * (Ytop - (Yir(InicN) / DivT))
@@ -347,6 +350,8 @@ L2:
         gpGraf.DrawLine(System.Drawing.Pens.Black, 0, Hg - 1, 0, 0)
 
 L0:
+        If gpGraf IsNot Nothing Then gpGraf.Dispose()
+        If myPen IsNot Nothing Then myPen.Dispose()
     End Sub 'GrafBas
 
     Public Sub PLRSetFirstBas()
@@ -451,6 +456,7 @@ L0:
             PkLbl(J, HScaleMode, XScale).Text = sPkLbl
             PkLbl(J, HScaleMode, XScale).Visible = True
         Next J 'v07h
+        gpM.Dispose()
     End Sub 'PeakLabel
 
     Public Sub MetaFileCreation()
@@ -491,17 +497,15 @@ L0:
             'This draws the figure on the defined Enhanced Metafile CurPicAddr.
             Form3.FigComplete(pr)
 
+            'Complete the rendering of the figure into the meta file.
+            CurDC = CloseEnhMetaFile(pr)
+            Form3.CopyClip(CurDC)  ' Sets clipboard events.
+            'The meta file is now available for Microsoft Word, PaintShop, etc.
+            'and its handle belongs to the clipboard.
         Else
             MsgBox("NECA DE PITIBIRIBA", MsgBoxStyle.OkOnly)
         End If
 
-        'Complete the rendering of the figure into the meta file.
-        CurDC = CloseEnhMetaFile(pr)
-        Form3.CopyClip(CurDC)  ' Sets clipboard events.
-
-        'The meta file is now available for Microsoft Word, PaintShop, etc.
-        'and its handle is deleted.
-        Call DeleteEnhMetaFile(CurDC)
         ' The screen DC is released only after the metafile has been closed.
         Call ReleaseDC(0, DCScreen)
     End Sub 'MetafileCreation

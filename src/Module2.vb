@@ -243,10 +243,6 @@ Module Module2
         DeleteObject(hPenW)
         DeleteObject(hPenS)
 
-        DeleteObject(hFont)
-        DeleteObject(hFontPeq)
-        DeleteObject(hFontSymb)
-
 
     End Sub
     ''' <summary>
@@ -561,6 +557,7 @@ Module Module2
                 End If
             End If
             'Axis titles
+            SelectObject(hpDC, hFontOld)
             DeleteObject(hFont)
             hFont = CreateFont(-11, 0, 0, 0, 400, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
             SelectObject(hpDC, hFont)
@@ -590,6 +587,7 @@ Module Module2
                 SelectObject(hpDC, hFont)
                 sText = "%T"
                 TextOut(hpDC, Lg - 22, Tg - 20, sText, Len(sText))
+                SelectObject(hpDC, hFontOld)
                 DeleteObject(hFont)
                 ' Escapement 900 runs text upward, so it starts below the middle by about 2 px per
                 ' character. The 2700 escapement used for absorbance runs downward and starts
@@ -676,7 +674,6 @@ Module Module2
         DeleteObject(hPenL)
         SelectObject(hpDC, hFontPrev)
         DeleteObject(hFontV)
-        DeleteObject(OldTxtCol)
         SetTextColor(hpDC, OldTxtCol)
     End Sub
     ''' <summary>
@@ -760,7 +757,7 @@ Module Module2
         hFontB = CreateFont(-12, 0, 0, 0, 700, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
         SelectObject(hDC, hFontB)
         LblText = Form5.Label14A(0).Text
-        xL = HScFac * Form5.Label14A(0).Left + 22
+        xL = HScFac * (Form5.Label14A(0).Left + 22)
         yL = VScFac * (Form5.Label14A(0).Top + 7)
         TextOut(hDC, xL, yL, LblText, Len(LblText))
         SelectObject(hDC, hFontPrev)

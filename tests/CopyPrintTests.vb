@@ -23,6 +23,27 @@ Public Class CopyPrintTests
         Return Types
     End Function
 
+    ''' <summary>Whether CurPic.emf deletes a pen or font while it is selected.</summary>
+    Private Shared Function DeletesASelectedObject() As Boolean
+        Dim Data() As Byte = File.ReadAllBytes(CurPicAddr)
+        Dim KindOf As New Dictionary(Of Integer, Integer), Selected As New Dictionary(Of Integer, Integer)
+        Dim Offset As Integer = 0
+        While Offset < Data.Length
+            Dim Kind As Integer = BitConverter.ToInt32(Data, Offset), Index As Integer = 0
+            If Offset + 8 < Data.Length Then Index = BitConverter.ToInt32(Data, Offset + 8)
+            Select Case Kind
+                Case 38, 82 'EMR_CREATEPEN, EMR_EXTCREATEFONTINDIRECTW
+                    KindOf(Index) = Kind
+                Case 37 'EMR_SELECTOBJECT; stock object 13 is the system font
+                    Selected(If(KindOf.ContainsKey(Index), KindOf(Index), If((Index And &HFF) = 13, 82, 38))) = Index
+                Case 40 'EMR_DELETEOBJECT
+                    If Selected.ContainsValue(Index) Then Return True
+            End Select
+            Offset += BitConverter.ToInt32(Data, Offset + 4)
+        End While
+        Return False
+    End Function
+
     Private Shared Function StartCopyMode() As ReadIR3Mod2014.Form3
         Form5Tests.OpenDemo()
         Forms.Form5.Button4.PerformClick()
@@ -83,6 +104,11 @@ Public Class CopyPrintTests
                    Next
                    Assert.Contains(Forms.Form5.Label14_0.Text, Texts)
                    Assert.Contains("ReadIR3Mod2014 - Example Lab - A. N. Author", Texts)
+                   Assert.False(DeletesASelectedObject())
+                   ' In the smaller copy, each label's rectangle keeps the label's own width.
+                   For N As Integer = 1 To NNPCollec
+                       Assert.Equal(PkLbl(N, HScaleMode, XScale).Width, R(N, HScaleMode, XScale).Right_Renamed - R(N, HScaleMode, XScale).Left_Renamed)
+                   Next
                    ' Without the grid and the peak labels, fewer lines and texts are drawn.
                    Copy.Button5.PerformClick()
                    Copy.Button14.PerformClick()
