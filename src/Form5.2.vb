@@ -559,6 +559,7 @@ NotEnoughMem:
         ' cleared to the background first.
         gr = Graphics.FromImage(BitPic)
         gr.Clear(PictureBox1.BackColor)
+        gr.Dispose()
 
         ' Below: Vertical Grid, for grey only
         HVGridBas(0, PictureBox1.Width, 0, PictureBox1.Height)

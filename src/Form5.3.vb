@@ -41,9 +41,8 @@ Partial Public Class Form5
             Next N2
         Next N1
         'Collect peaks in NPCollec
-        NNPCollec = 1
-        ' If no top was found, NPeakTop(1) is still 0 from the ReDim, so the collection starts
-        ' with index 0.
+        ' If no top was found, the collection stays empty.
+        NNPCollec = Math.Min(1, NNPeakTops)
         NPCollec(1) = NPeakTop(1)
 
         ' HV converts Yir units to pixels. For example, a 400-pixel picture with Ytop - Ybott =
@@ -87,7 +86,7 @@ SonParejos:
         DG1.Columns(6).HeaderText = "Yir(NPCollec(N))/DivT"
         DG1.Columns(7).HeaderText = "Xir(NPCollec(N)"
         For N1 = 1 To NNPCollec
-            DG1.Rows.Add()
+            If DG1.Rows.Count < N1 Then DG1.Rows.Add()
             mgrDG = DG1.Rows(N1 - 1)
             mgrDG.Cells(4).Value = N1
             mgrDG.Cells(5).Value = NPCollec(N1)
@@ -393,6 +392,7 @@ SonParejos:
         Call HVGridBas(0, PictureBox1.Width, 0, PictureBox1.Height)
         Call GrafBas(0, PictureBox1.Width, 0, PictureBox1.Height)
         Call PeakLabelBas(0, 0)
+        GraficData.Dispose()
         PictureBox1.Refresh()
         Carregando = False
 
@@ -411,6 +411,7 @@ SonParejos:
         RECTSC.Width = PictureBox1.Width + 1
         RECTSC.Height = PictureBox1.Height + 1
         GraphicsS.DrawRectangle(Pens.Black, RECTSC)
+        GraphicsS.Dispose()
     End Sub
     Private Sub Label14_0_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label14_0.DoubleClick
         If Button2.Text = "End Mark" Then Button2_Click(Nothing, New System.EventArgs)
