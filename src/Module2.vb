@@ -5,11 +5,14 @@ Module Module2
 
     ''' <summary>
     ''' A DC from GetDC has to be given back with ReleaseDC when drawing ends. Until then it stays
-    ''' in DCPicture.
+    ''' in DCPicture, and the next call gives it back before taking another.
     ''' </summary>
     Public Sub AcharDCPicture(ByVal hHandle As IntPtr)
+        If DCPicture <> IntPtr.Zero Then ReleaseDC(DCWindow, DCPicture)
+        DCWindow = hHandle
         DCPicture = GetDC(hHandle)
     End Sub
+    Private DCWindow As IntPtr
 
     ''' <summary>
     ''' Rounds Num half-up to Casas decimals. Num = 1.25 with Casas = 1 gives 12.5, so k = 13 and
