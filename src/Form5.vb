@@ -141,7 +141,7 @@ Partial Public Class Form5
                 ListBox1.Items.Add("Yfactor = " & YFactor)
             ElseIf Mid(Qualquer, 1, 9) = "##DELTAX=" Then  '9 character size in ##deltax=xxx
                 Qualquer = Mid(Qualquer, 10, Len(Qualquer) - 9)
-                StepIr = Val(Qualquer)
+                StepIr = Math.Abs(Val(Qualquer))
             ElseIf Mid(Qualquer, 1, 10) = "##NPOINTS=" Then
                 Qualquer = Mid(Qualquer, 11, Len(Qualquer) - 10)
                 LendadIr = Val(Qualquer)
@@ -177,8 +177,8 @@ Partial Public Class Form5
             YFactor = YFactor * MultGlobal
             YirminL = YirminL * MultGlobal
             YirmaxL = YirmaxL * MultGlobal
-            ' StepHO holds the negated DELTAX. The unit and NoInvert decide whether each step adds
-            ' or subtracts it.
+            ' StepHO holds the negated size of DELTAX, whose sign follows the file's direction. The
+            ' unit and NoInvert decide whether each step adds or subtracts it.
             StepHO = -StepIr
             Seek(1, ii)
             ReDim Vals(30)

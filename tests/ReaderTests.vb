@@ -80,6 +80,13 @@ Public Class ReaderTests
                    Next
                    Assert.Equal(1048.0!, Xir(NPCollec(1)))
                    Assert.Equal("Ethanol (liquid film)", Forms.Form5.Label14A(0).Text)
+                   ' A file written from 4000 down, with the negative DELTAX of that direction.
+                   Choose("data/DescendingWavenumbers.dx")
+                   Forms.Form5.OpenIrFileJCamp()
+                   Assert.Equal(4000.0, InicHcm)
+                   Assert.Equal(3984.0, FinHcm)
+                   Assert.Equal(3998.0!, Xir(2))
+                   Assert.Equal(80.0, Yir(2) / DivT, 4)
                End Sub)
     End Sub
 
