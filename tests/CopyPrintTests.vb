@@ -5,15 +5,20 @@ Imports System.IO
 ''' through FormPaper to the printer stand-in.
 ''' </summary>
 Public Class CopyPrintTests
-    ''' <summary>The records of CurPic.emf: their types, and the texts of the text records.</summary>
-    Private Shared Function Records(ByRef Texts As List(Of String)) As List(Of Integer)
+    ''' <summary>
+    ''' The records of CurPic.emf: their types, their first words (the object index of object
+    ''' records), and the texts of the text records.
+    ''' </summary>
+    Private Shared Function Records(ByRef Texts As List(Of String), Optional ByRef Words As List(Of Integer) = Nothing) As List(Of Integer)
         Dim Data() As Byte = File.ReadAllBytes(CurPicAddr)
         Dim Types As New List(Of Integer)
         Texts = New List(Of String)
+        Words = New List(Of Integer)
         Dim Offset As Integer = 0
         While Offset < Data.Length
             Dim Kind As Integer = BitConverter.ToInt32(Data, Offset)
             Types.Add(Kind)
+            Words.Add(BitConverter.ToInt32(Data, Offset + 8))
             If Kind = 84 Then 'EMR_EXTTEXTOUTW
                 Dim Count As Integer = BitConverter.ToInt32(Data, Offset + 44)
                 Texts.Add(Text.Encoding.Unicode.GetString(Data, Offset + BitConverter.ToInt32(Data, Offset + 48), 2 * Count))
@@ -23,14 +28,11 @@ Public Class CopyPrintTests
         Return Types
     End Function
 
-    ''' <summary>Whether CurPic.emf deletes a pen or font while it is selected.</summary>
-    Private Shared Function DeletesASelectedObject() As Boolean
-        Dim Data() As Byte = File.ReadAllBytes(CurPicAddr)
+    ''' <summary>Whether the records, with their first words, delete a pen or font while it is selected.</summary>
+    Private Shared Function DeletesASelectedObject(ByVal Types As List(Of Integer), ByVal Words As List(Of Integer)) As Boolean
         Dim KindOf As New Dictionary(Of Integer, Integer), Selected As New Dictionary(Of Integer, Integer)
-        Dim Offset As Integer = 0
-        While Offset < Data.Length
-            Dim Kind As Integer = BitConverter.ToInt32(Data, Offset), Index As Integer = 0
-            If Offset + 8 < Data.Length Then Index = BitConverter.ToInt32(Data, Offset + 8)
+        For I As Integer = 0 To Types.Count - 1
+            Dim Kind As Integer = Types(I), Index As Integer = Words(I)
             Select Case Kind
                 Case 38, 82 'EMR_CREATEPEN, EMR_EXTCREATEFONTINDIRECTW
                     KindOf(Index) = Kind
@@ -39,8 +41,7 @@ Public Class CopyPrintTests
                 Case 40 'EMR_DELETEOBJECT
                     If Selected.ContainsValue(Index) Then Return True
             End Select
-            Offset += BitConverter.ToInt32(Data, Offset + 4)
-        End While
+        Next
         Return False
     End Function
 
@@ -90,8 +91,8 @@ Public Class CopyPrintTests
                    Dim Copy As ReadIR3Mod2014.Form3 = StartCopyMode()
                    File.Delete(CurPicAddr)
                    Copy.Command11.PerformClick()
-                   Dim Texts As List(Of String) = Nothing
-                   Dim WithGrid As List(Of Integer) = Records(Texts)
+                   Dim Texts As List(Of String) = Nothing, Words As List(Of Integer) = Nothing
+                   Dim WithGrid As List(Of Integer) = Records(Texts, Words)
                    Assert.Equal(1, WithGrid.First())
                    Assert.Equal(14, WithGrid.Last())
                    ' The figure, mapped to device units, reaches down most of the height of Form3's picture.
@@ -104,7 +105,7 @@ Public Class CopyPrintTests
                    Next
                    Assert.Contains(Forms.Form5.Label14_0.Text, Texts)
                    Assert.Contains("ReadIR3Mod2014 - Example Lab - A. N. Author", Texts)
-                   Assert.False(DeletesASelectedObject())
+                   Assert.False(DeletesASelectedObject(WithGrid, Words))
                    ' In the smaller copy, each label's rectangle keeps the label's own width.
                    For N As Integer = 1 To NNPCollec
                        Assert.Equal(PkLbl(N, HScaleMode, XScale).Width, R(N, HScaleMode, XScale).Right_Renamed - R(N, HScaleMode, XScale).Left_Renamed)
