@@ -467,18 +467,18 @@ L0:
         Dim DCScreen As Integer
 
         DCScreen = GetDC(0)   'GetDC of screen device for meta file DC
-        Dim HorizRes, VertRes, LogPxPerInchX, LogPxPerInchY, PhysPxPerMeterX, PhysPxPerMeterY As Integer
+        Dim HorizRes, VertRes, HorzSizeMm, VertSizeMm, LogPxPerInchX, LogPxPerInchY As Integer
 
         HorizRes = GetDeviceCaps(DCScreen, HORZRES)   ' Horizontal width of entire desktop, in pixels.
         VertRes = GetDeviceCaps(DCScreen, Module1.VERTRES)    ' Vertical height of entire desktop, in pixels.
-        LogPxPerInchX = GetDeviceCaps(DCScreen, 4)    ' Horizontal physical width of the screen in millimeters.
-        LogPxPerInchY = GetDeviceCaps(DCScreen, 6)    ' Vertical physical height of the screen in millimeters.
-        PhysPxPerMeterX = GetDeviceCaps(DCScreen, 88)    ' Horizontal resolution, in pixels per logical inch.
-        PhysPxPerMeterY = GetDeviceCaps(DCScreen, 90)    ' Vertical resolution, in pixels per logical inch.
+        HorzSizeMm = GetDeviceCaps(DCScreen, 4)    ' Horizontal physical width of the screen in millimeters.
+        VertSizeMm = GetDeviceCaps(DCScreen, 6)    ' Vertical physical height of the screen in millimeters.
+        LogPxPerInchX = GetDeviceCaps(DCScreen, 88)    ' Horizontal resolution, in pixels per logical inch.
+        LogPxPerInchY = GetDeviceCaps(DCScreen, 90)    ' Vertical resolution, in pixels per logical inch.
 
         'Making a metafile of a picture contained in PictureBox2.
-        ScalingX = Form3.PictureBox2.ClientRectangle.Width / PhysPxPerMeterX
-        ScalingY = Form3.PictureBox2.ClientRectangle.Height / PhysPxPerMeterY
+        ScalingX = Form3.PictureBox2.ClientRectangle.Width / LogPxPerInchX
+        ScalingY = Form3.PictureBox2.ClientRectangle.Height / LogPxPerInchY
         ' CreateEnhMetaFile takes the frame in hundredths of a millimetre, hence the factor of
         ' 2540 per inch.
         Call SetRect(rects, 0, 0, ScalingX * 2540, ScalingY * 2540)  'Specify the area covered by the picture.
@@ -490,10 +490,10 @@ L0:
             ' viewport extents only take effect in this mode, with separate X and Y scaling.
             Call SetMapMode(pr, 8)
             'Controls the 'X' and 'Y' axes margins.
-            Call SetWindowExtEx(pr, ScalingX * PhysPxPerMeterX, ScalingY * PhysPxPerMeterY, 0)
+            Call SetWindowExtEx(pr, ScalingX * LogPxPerInchX, ScalingY * LogPxPerInchY, 0)
             ' The viewport extent is the same size in device pixels: inches times 25.4 gives
             ' millimetres, and times HorizRes per screen millimetre gives pixels.
-            Call SetViewportExtEx(pr, ScalingX * 25.4 * HorizRes / LogPxPerInchX, ScalingY * 25.4 * VertRes / LogPxPerInchY, 0)
+            Call SetViewportExtEx(pr, ScalingX * 25.4 * HorizRes / HorzSizeMm, ScalingY * 25.4 * VertRes / VertSizeMm, 0)
             'This draws the figure on the defined Enhanced Metafile CurPicAddr.
             Form3.FigComplete(pr)
 
