@@ -102,9 +102,9 @@ Module Module2
     Public Sub HVGrid(ByVal HpDC As Integer, ByVal Lg As Integer, ByVal Wg As Integer, ByVal Tg As Integer, ByVal Hg As Integer)
         ' Draw the Horizontal and vertical axes on DC
         Dim i As Short
-        hPenW = CreatePen(0, 1, ColW) 'Exceptionally, I'll color the grid lines here. This is because as I apply a DashDot style, some color lines must prevail over the grey background.
+        hPenW = CreatePen(PS_SOLID, 1, ColW) 'Exceptionally, I'll color the grid lines here. This is because as I apply a DashDot style, some color lines must prevail over the grey background.
         Dim hpenOld As Integer = SelectObject(HpDC, hPenW)
-        hPenS = CreatePen(0, 1, ColS)
+        hPenS = CreatePen(PS_SOLID, 1, ColS)
         Select Case YGridLines
             Case 0
                 i = 0
@@ -263,8 +263,8 @@ Module Module2
         If BW Then Col3 = RGB(0, 0, 0)
         Col0 = ColorTranslator.ToWin32(Color.Black) ' Color of Interpolated Points
         Ov2 = True 'Flag to stop painting pixels
-        hPenI = CreatePen(0, 1, Col3) 'Pen to Real outputs or peaks that are plotted
-        Col2 = CreatePen(0, 1, Col0) 'Pen to interpolated points
+        hPenI = CreatePen(PS_SOLID, 1, Col3) 'Pen to Real outputs or peaks that are plotted
+        Col2 = CreatePen(PS_SOLID, 1, Col0) 'Pen to interpolated points
         hpenOld = SelectObject(hpDC, hPenI) 'Change the pen to hPenI
 
         yt = Tg + (Hg / (Ytop - Ybott)) * (Ytop - (Yir(InicN)) / DivT)
@@ -292,7 +292,7 @@ Module Module2
     ''' </summary>
     Public Sub HVScale(ByVal hpDC As Integer, ByVal Lg As Integer, ByVal Wg As Integer, ByVal Tg As Integer, ByVal Hg As Integer, ByVal VScCol As Integer, ByVal Sc1 As Boolean, ByVal Sc2 As Boolean, ByVal Sc3 As Boolean, ByVal Sc4 As Boolean, ByVal WVU As Short)
         'Draw the scales, ticks and axis titles around the graph
-        SetBkMode(hpDC, 1)
+        SetBkMode(hpDC, TRANSPARENT)
         Dim i As Integer
         Dim OffWL, OffWN As Single
         ' If one major step is taller than the picture, nothing is drawn, fonts included.
@@ -635,7 +635,7 @@ Module Module2
         Else
             LblCol = ColorTranslator.ToOle(Color.Black)
         End If
-        hPenL = CreatePen(0, 1, LblCol)
+        hPenL = CreatePen(PS_SOLID, 1, LblCol)
         hPenPrev = SelectObject(hpDC, hPenL)
         ' With escapement 2700 the peak values read downward along the box.
         hFontV = CreateFont(12, 5, 2700, 2700, 400, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
@@ -724,7 +724,7 @@ Module Module2
         Dim xC, yC As Integer
         hFontM = CreateFont(-10, 0, 0, 0, 400, 0, 0, 0, 0, 0, 0, 0, 0, "Arial")
         hFontPrev = SelectObject(hpDC, hFontM)
-        SetBkMode(hpDC, 1)
+        SetBkMode(hpDC, TRANSPARENT)
         OldTxtCol = SetTextColor(hpDC, TxtCol)
         Credit = "ReadIR3Mod2014 - Example Lab - A. N. Author"
         xC = Lg + Wg - 220
@@ -769,7 +769,7 @@ Module Module2
     End Sub
     Public Sub FramesAPI(ByVal hDC As Integer, ByVal Wf As Integer, ByVal Hf As Integer, ByVal Lg As Integer, ByVal Tg As Integer, ByVal Hg As Integer, ByVal Wg As Integer)
         'Draw the outer frame of the picture and the box around the graph
-        Dim hPenF As Integer = CreatePen(0, 1, ColFrame)
+        Dim hPenF As Integer = CreatePen(PS_SOLID, 1, ColFrame)
         Dim hPenPrev As Integer = SelectObject(hDC, hPenF)
         If DoFrame Then
             MoveToEx(hDC, 0, 0, 0)
@@ -785,7 +785,7 @@ Module Module2
         Dim hPenFrame As Integer = hPenF
         ' The new pen is selected before the frame pen is deleted, so no pen is deleted while
         ' selected.
-        hPenF = CreatePen(0, 1, ColorTranslator.ToOle(Color.Black))
+        hPenF = CreatePen(PS_SOLID, 1, ColorTranslator.ToOle(Color.Black))
         SelectObject(hDC, hPenF)
         DeleteObject(hPenFrame)
         MoveToEx(hDC, Lg, Tg, 0)
