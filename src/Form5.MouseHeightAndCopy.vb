@@ -94,9 +94,6 @@ Partial Public Class Form5
     End Sub
 
     Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown
-        Dim PosOrigX As Single = e.X
-        Dim PosOrigY As Single = e.Y
-
         If e.Button = System.Windows.Forms.MouseButtons.Left Then
             If PeakPick Then
 

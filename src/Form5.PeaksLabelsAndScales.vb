@@ -279,15 +279,8 @@ SonParejos:
     End Sub
 
     Sub RedrawLines()
-        Dim mTPX, mWid, mHei, mWLeft As Integer
         Dim StepMinE, AmplCm As Double
         Dim GraficData As System.Drawing.Graphics
-        'Height and top of ActivePictureBox
-        mHei = PictureBox1.ClientRectangle.Height
-        mWid = PictureBox1.ClientRectangle.Width
-        mTPX = PictureBox1.Top
-        mWLeft = PictureBox1.Left
-        '
         'YScale of the IR spectrum is the same as in the IR3 programming
         '
         ColS = ColorTranslator.ToOle(Label4.BackColor)
@@ -339,7 +332,7 @@ SonParejos:
 
             Select Case HScaleMode
                 Case 0
-                    AmplCm = 1.4705882352941178
+                    AmplCm = 5100 / 3468
                     StartE = 3000 * AmplCm
                     StartD = StartE + 2000 * AmplCm
                     StepWE = 50 * AmplCm
@@ -349,7 +342,7 @@ SonParejos:
                     StepSC = 2 * StepSE
                     StepSD = StepSC
                 Case 1
-                    AmplCm = 2.0408163265306123
+                    AmplCm = 7000 / 3430
                     StartE = 3000 * AmplCm
                     StartD = StartE + 1000 * AmplCm
                     StepWE = 50 * AmplCm
@@ -359,7 +352,7 @@ SonParejos:
                     StepSC = StepSE
                     StepSD = StepSC
                 Case 2
-                    AmplCm = 1.1627906976744187
+                    AmplCm = 5000.0# / 4300
                     StartE = 3000 * AmplCm
                     StartD = StartE + 2000 * AmplCm
                     StepWE = 50 * AmplCm

@@ -281,14 +281,7 @@ NotEnoughMem:
 
     Sub GraphIr4()
 
-        Dim TopoPicY, LeftPicX As Integer
-        Dim WidthClient1, HeightClient1 As Integer
         Dim AMu As Double
-
-        HeightClient1 = PictureBox1.ClientRectangle.Height
-        WidthClient1 = PictureBox1.ClientRectangle.Width
-        TopoPicY = PictureBox1.Top
-        LeftPicX = PictureBox1.Left
 
         ColS = ColorTranslator.ToOle(Me.Label4.BackColor)
         ColW = ColorTranslator.ToWin32(Me.Label5.BackColor)
@@ -438,14 +431,7 @@ NotEnoughMem:
 
     Sub GraphIr4Bas()
 
-        Dim TopoPicY, LeftPicX As Integer
-        Dim WidthClient1, HeightClient1 As Integer
         Dim AMu As Double
-
-        HeightClient1 = PictureBox1.ClientRectangle.Height
-        WidthClient1 = PictureBox1.ClientRectangle.Width
-        TopoPicY = PictureBox1.Top
-        LeftPicX = PictureBox1.Left
 
         ColS = ColorTranslator.ToOle(Me.Label4.BackColor)
         ColW = ColorTranslator.ToWin32(Me.Label5.BackColor)
