@@ -299,7 +299,7 @@ SonParejos:
         HStepW = HStepS / 2!
         HStartS = 0
         If Start05 And VScaleMode = 0 Then HStartS = 1
-        ' XScale=1 is always wavenumber
+        ' XScale=1 is micrometres
         If XScale = 1 Then
             StepMinE = 102.04081632653062
             'Concentric intervals:
@@ -328,7 +328,7 @@ SonParejos:
             StartD = PictureBox1.ClientRectangle.Width
             StepWC = StepWE
             StepWD = 0!
-        ElseIf XScale = 0 Then 'XScal is micrometer
+        ElseIf XScale = 0 Then 'XScale 0 is wavenumbers
 
             Select Case HScaleMode
                 Case 0
@@ -478,7 +478,7 @@ SonParejos:
         ScChg = True
         ' HScaleMode is left as it was, so returning to micrometres restores the previous mode,
         ' and the label set in use is PkLbl(N, HScaleMode, 1).
-        XScale = 1 '1/cm
+        XScale = 1 'micrometres
         Button5.BackColor = System.Drawing.Color.FromArgb(128, 255, 255)
         Button6.BackColor = System.Drawing.SystemColors.Control
         Button7.BackColor = System.Drawing.SystemColors.Control

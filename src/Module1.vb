@@ -297,7 +297,7 @@ L2:
         If gpBas IsNot Nothing Then gpBas.Dispose()
         myPenGray.Dispose()
         myPenRed.Dispose()
-    End Sub 'HVGrid
+    End Sub 'HVGridBas
 
 
     Public Sub GrafBas(ByVal Lg As Integer, ByVal Wg As Integer, ByVal Tg As Integer, ByVal Hg As Integer)
@@ -391,7 +391,7 @@ L0:
             End With 'PkLbl
         Next 'NPCollec(J)
 
-    End Sub 'PLRSetFirst
+    End Sub 'PLRSetFirstBas
 
 
     Public Sub PeakLabelBas(ByRef Lg As Integer, ByRef Tg As Integer)
@@ -457,7 +457,7 @@ L0:
             PkLbl(J, HScaleMode, XScale).Visible = True
         Next J 'v07h
         gpM.Dispose()
-    End Sub 'PeakLabel
+    End Sub 'PeakLabelBas
 
     Public Sub MetaFileCreation()
         Dim ScalingX, ScalingY As Single

@@ -50,7 +50,7 @@ Module Module2
     Public ScChg As Boolean
     Private yt, xt As Integer
     'R() holds the coordinates of the label rectangles
-    ' Index 2 = HScaleMode, Index 3 = XScale (0-wavelength, 1-wavenumbers)
+    ' Index 2 = HScaleMode, Index 3 = XScale (0-wavenumbers, 1-wavelength)
     Public R(30, 2, 1) As RECT
     Public PkLbl(30, 2, 1) As VerticalLabel90.VerticalLabel90
     Public DG1 As DataGridView = FormCheck.DataGridView1
