@@ -21,7 +21,7 @@ Partial Public Class Form5
 
         ' Any runtime error from here on, including a short or unreadable file, lands in the same
         ' handler as the format checks, which shows the message and closes file 1.
-        On Error GoTo NotEnoughMem
+        On Error GoTo CannotOpen
 
         Dim I, I_, I2, J As Short
         Dim ErroMs As String
@@ -57,7 +57,7 @@ Partial Public Class Form5
         ' as unsupported.
         If Not B2 Then
             ErroMs = "Cannot open!" & vbCrLf & "This file is corrupted," & vbCrLf & "or has unsupported format."
-            GoTo NotEnoughMem
+            GoTo CannotOpen
         End If
 
         FileClose(1)
@@ -72,7 +72,7 @@ Partial Public Class Form5
             ErroMs = "This program can open only files" & vbCrLf & _
                      "with abscissa units in CM-1." & vbCrLf & _
                      "Sorry!"
-            GoTo NotEnoughMem
+            GoTo CannotOpen
         End If
 
         ListBox2.SelectedIndex = ListBox2.Items.Count - 10 ' Coord. Y    
@@ -84,7 +84,7 @@ Partial Public Class Form5
             AbsData = False
         Else
             ' Any other ordinate label reaches the handler with the generic message.
-            GoTo NotEnoughMem
+            GoTo CannotOpen
         End If
         ' 41943,04 = 8388608 / 200
 
@@ -267,7 +267,7 @@ Partial Public Class Form5
         End If
 
         Exit Sub
-NotEnoughMem:
+CannotOpen:
         Cursor.Current = Cursors.Default
         Erro = True
         If ErroMs = "" Then ErroMs = "Something is wrong here!!"

@@ -31,13 +31,13 @@ Partial Public Class Form5
 
     Sub ReadFileDataJCamp()
         Dim c1 As Byte, c2 As Byte, i As Integer, n As Short, nn2 As Short, StepIr As Double
-        Dim PrimX As Double, UltX As Double, PosAntes As Integer, VarArr As String, VarArr2 As String
+        Dim PrimX As Double, UltX As Double, PosAntes As Integer, VarArr As String, XUnits As String
         Dim NoInvert As Boolean, NUseless As Short, IR3Format As Boolean, ii As Integer
         Dim Vals() As Double, varL As String, XFactor As Double, YFactor As Double
         Dim YirmaxL As Double, YirminL As Double
-        Dim Afirst As Single, Limp50 As Single
-        Dim LickF As Single, Qualquer As String, VarLast As String
-        Dim Linha As String, VarArradd As Double, Textoadd As Double
+        Dim Afirst As Single, Allfirst As Single
+        Dim Resolution As Single, Qualquer As String, YUnits As String
+        Dim Linha As String, NewYirmaxL As Double
 
         Dim AuxYirmax As Double, AuxYirmin As Double
         Dim AuxleSY0 As Single, AuxleSY1 As Single
@@ -124,14 +124,14 @@ Partial Public Class Form5
                 End If
             ElseIf Mid(Qualquer, 1, 13) = "##RESOLUTION=" Then 'Resolution (if available)
                 Qualquer = Mid(Qualquer, 14, Len(Qualquer) - 13)
-                LickF = Val(Qualquer)
+                Resolution = Val(Qualquer)
             ElseIf Mid(Qualquer, 1, 9) = "##XUNITS=" Then  'Para controle do X  1/cm ou micrometers
-                VarArr2 = Mid(Qualquer, 10, Len(Qualquer) - 9)
-                Label14A(5).Text = "XUNITS=" + VarArr2
+                XUnits = Mid(Qualquer, 10, Len(Qualquer) - 9)
+                Label14A(5).Text = "XUNITS=" + XUnits
             ElseIf Mid(Qualquer, 1, 9) = "##YUNITS=" Then 'Transmittance or absorbance
                 Qualquer = Mid(Qualquer, 10, Len(Qualquer) - 9)
-                VarLast = Qualquer
-                Label14A(6).Text = "YUNITS=" + VarLast 'label for Ordinates (Y) TRAnsmittance or ABsorbance
+                YUnits = Qualquer
+                Label14A(6).Text = "YUNITS=" + YUnits 'label for Ordinates (Y) TRAnsmittance or ABsorbance
             ElseIf Mid(Qualquer, 1, 10) = "##XFACTOR=" Then 'To find the XFactor
                 Qualquer = Mid(Qualquer, 11, Len(Qualquer) - 10)
                 XFactor = Val(Qualquer)
@@ -198,7 +198,7 @@ Partial Public Class Form5
             ' the direction.
             nn2 = (Vals(2) - Vals(1)) / StepIr
             ListBox1.Items.Add("MaxG=" & nn2)
-            If VarArr2 = "1/CM" Then
+            If XUnits = "1/CM" Then
                 If nn2 < 0 Then
                     nn2 = -nn2
                     NoInvert = True
@@ -206,7 +206,7 @@ Partial Public Class Form5
                 Else
                     InicHcm = UltX
                 End If
-            ElseIf VarArr2 = "MICROMETERS" Then
+            ElseIf XUnits = "MICROMETERS" Then
                 If nn2 > 0 Then
                     NoInvert = True
                     InicHcm = 10000 / PrimX
@@ -263,13 +263,13 @@ Partial Public Class Form5
                     Else
                         VarArr = Linha
                     End If
-                    If VarArr2 = "1/CM" Then
+                    If XUnits = "1/CM" Then
                         If NoInvert = False Then
                             XirRev(i) = XirRev(i - 1) - StepHO
                         Else
                             XirRev(i) = XirRev(i - 1) + StepHO
                         End If
-                    ElseIf VarArr2 = "MICROMETERS" Then
+                    ElseIf XUnits = "MICROMETERS" Then
                         If NoInvert = False Then
                             XirRev(i) = XirRev(i - 1) + StepHO
                         Else
@@ -282,17 +282,17 @@ Partial Public Class Form5
 
             ' Absorbance is converted to transmittance T = 1/10^A, e.g. A=2 gives 0.01. Because
             ' this reverses the order, MINY becomes the maximum and MAXY the minimum.
-            If VarLast = "ABSORBANCE" Then
-                Textoadd = 1 / 10 ^ (YirminL)
+            If YUnits = "ABSORBANCE" Then
+                NewYirmaxL = 1 / 10 ^ (YirminL)
                 YirminL = 1 / 10 ^ (YirmaxL)
-                YirmaxL = Textoadd
+                YirmaxL = NewYirmaxL
                 For n = 1 To LendadIr
                     YirRev(n) = 1 / Math.Pow(10, YirRev(n))
                 Next
             End If
 
             ' Micrometres are converted to wavenumbers, e.g. 2.5 um gives 4000 cm^-1.
-            If VarArr2 = "MICROMETERS" Then
+            If XUnits = "MICROMETERS" Then
                 For n = 1 To LendadIr
                     XirRev(n) = 10000.0# / XirRev(n)
                 Next
@@ -320,13 +320,12 @@ Partial Public Class Form5
             ListBox1.Items.Add("Yirmax = " & Yirmax / DivT)
             ' After the 1/x conversion the micrometre spacing is not uniform, so the first gap is
             ' taken as the step.
-            VarArradd = Xir(2) - Xir(1)
-            If VarArr2 = "MICROMETERS" Then StepHO = VarArradd
+            If XUnits = "MICROMETERS" Then StepHO = Xir(2) - Xir(1)
             FileClose(1)
             NSpacesHO = LendadIr - 1
             Label9.Text = "Number of points: " & LendadIr
             Label11.Text = "points: " & StepHO & " cm^(-1)"
-            If VarArr2 = "1/CM" Then
+            If XUnits = "1/CM" Then
                 ' For example, 400 + 1800 * 2 = 4000 for 1801 points with a step of 2.
                 FinHcm = InicHcm + NSpacesHO * StepHO
             Else
@@ -346,9 +345,9 @@ Partial Public Class Form5
             AuxYirmax = Yirmax / DivT
             AuxYirmin = Yirmin / DivT
             ' Scale Yir
-            Limp50 = AuxYirmax
+            Allfirst = AuxYirmax
             AuxleSY1 = AuxYirmin
-            Afirst = Math.Round(Limp50, 2)
+            Afirst = Math.Round(Allfirst, 2)
             AuxleSY0 = Math.Round(AuxleSY1, 2)
             ' The top of the scale is rounded up to the next multiple of 10, then pulled down by 5
             ' if the maximum is at least 5 below it, e.g. 83.4 gives 90 and then 85.
@@ -393,8 +392,8 @@ Partial Public Class Form5
     End Sub
 
     Sub ReadFilePRN() 'read indata from file
-        ' Lines past 10000 raise an index error, which jumps to Label1.
-        Dim Aval(10000) As Double, Bval(10000) As Double, Mom(10000) As String
+        ' Lines past 10000 raise an index error, which jumps to CannotOpen.
+        Dim Bval(10000) As Double, Mom(10000) As String
         Dim n As Integer, nn As Integer
         Dim PosAntes As Integer, PosAntes2 As Integer
 
@@ -412,7 +411,7 @@ Partial Public Class Form5
         ScChg = True
         DivT = 41943.04
 
-        On Error GoTo Label1      'Permite intervir sobre o erro.
+        On Error GoTo CannotOpen      'Permite intervir sobre o erro.
 
         Me.Text = "Infrared Spectrum: File - (" + CurFileOpenSafe + ")"
         FileOpen(1, CurFileOpen, OpenMode.Input)
@@ -498,7 +497,7 @@ Partial Public Class Form5
 
 ' Any runtime error while reading lands here: the file is closed, the open spectrum given back
 ' and the file rejected, as the other readers do.
-Label1:  'rotina para o erro programado.
+CannotOpen:  'rotina para o erro programado.
         FileClose(1)
         Erro = True
         LendadIr = PointsBefore : Xir = XirBefore : Yir = YirBefore : DivT = DivTBefore
