@@ -1,6 +1,3 @@
-Imports VB = Microsoft.VisualBasic
-Imports System.Drawing.Printing
-Imports System.Drawing
 Friend Class Form3
 	Inherits System.Windows.Forms.Form
 	''' <summary>
@@ -333,13 +330,12 @@ Friend Class Form3
 
 	Sub CopyClip(ByVal hMDC As IntPtr)
 		Dim hMeta As System.IntPtr
-		Dim r As Integer
 		' The clipboard must be opened and emptied before SetClipboardData, and closed afterwards,
 		' or other programs cannot reach it.
 		OpenClipboard(Handle)
 		EmptyClipboard()
 		hMeta = SetClipboardData(CF_ENHMETAFILE, hMDC)
-		r = CloseClipboard
+		CloseClipboard()
 		' Once set, the metafile belongs to the clipboard; only one it refused is still ours.
 		If hMeta = IntPtr.Zero Then DeleteEnhMetaFile(hMDC)
 	End Sub

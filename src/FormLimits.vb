@@ -131,8 +131,8 @@ Friend Class FormLimits
 		Exit Sub
 		
 Control: 
-		Text1.Text = CStr(TSt1)
-		Text2.Text = CStr(TSt2)
+		Text1.Text = TSt1
+		Text2.Text = TSt2
 		MSGX = "It seems that there is something wrong" & vbCrLf & "with the limits you have entered." & vbCrLf & vbCrLf & "Please check."
 		
 		MsgBox(MSGX, MsgBoxStyle.Critical, "Error!")
@@ -205,8 +205,8 @@ Control:
 			End If
 			Exit Sub
 Control: 
-			Text1.Text = CStr(VSt1)
-			Text2.Text = CStr(VSt2)
+			Text1.Text = VSt1
+			Text2.Text = VSt2
 			OpSel = 2
 			' Goes back to the other unit with ErrSelNot set, so that change does not convert the
 			' text again.
@@ -239,8 +239,8 @@ Control:
 			End If
 			Exit Sub
 Control: 
-			Text1.Text = CStr(VSt1)
-			Text2.Text = CStr(VSt2)
+			Text1.Text = VSt1
+			Text2.Text = VSt2
 			OpSel = 1
 			ErrSelNot = True
 			Option1.Checked = True
