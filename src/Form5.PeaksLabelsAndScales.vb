@@ -99,7 +99,7 @@ SonParejos:
 
     Sub TopCollecModify()
         Dim N1, N2 As Short
-        Dim FileSpecial As String
+        Dim Msg As String
 
         'Prevent more than 30 peaks:
         For N1 = 1 To NNPCollec
@@ -137,8 +137,8 @@ SonParejos:
         ' 30. PkLbl has first indices 0 to 30 only.
         If NNPCollec > 30 Then
             NNPCollec = NNPCollec - 1
-            FileSpecial = "Cannot mark more than 30 peaks!"
-            MsgBox(FileSpecial, vbCritical, "Too many peaks!")
+            Msg = "Cannot mark more than 30 peaks!"
+            MsgBox(Msg, vbCritical, "Too many peaks!")
             Exit Sub
         End If
         NPCollec(NNPCollec) = NPeakTop(AddRemove)

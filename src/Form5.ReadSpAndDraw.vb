@@ -33,8 +33,8 @@ Partial Public Class Form5
         FileOpen(1, CurFileOpen, OpenMode.Binary, OpenAccess.Read)
         ListBox2.Items.Clear()
 
-        Dim B2 As Boolean
-        B2 = False
+        Dim DataFound As Boolean
+        DataFound = False
 
         Dim SDATA As Integer
         Dim LinSC As Short
@@ -48,14 +48,14 @@ Partial Public Class Form5
                 ' Seek now gives the 1-based byte position just after the "#DATA" line. This is
                 ' where the binary point values begin, and the read below starts there.
                 SDATA = Seek(1)
-                B2 = True
+                DataFound = True
                 Exit For
             End If
         Next LinSC
 
         ' Only the first line plus 80 more are searched for "#DATA"; a longer header is rejected
         ' as unsupported.
-        If Not B2 Then
+        If Not DataFound Then
             ErroMs = "Cannot open!" & vbCrLf & "This file is corrupted," & vbCrLf & "or has unsupported format."
             GoTo CannotOpen
         End If
@@ -184,35 +184,35 @@ Partial Public Class Form5
 
         FileClose(1)
 
-        Dim YminE, YminF, YmaxE, YmaxF As Single
+        Dim YtopE, YtopF, YbottE, YbottF As Single
 
         If AbsData Then
             ' Absorbance is Yir / DivT, and transmittance in percent is 100 / 10^A, so A = 1 gives
-            ' 10. The smallest raw absorbance gives the highest transmittance, so YminE is the top
+            ' 10. The smallest raw absorbance gives the highest transmittance, so YtopE is the top
             ' of the plot in both branches.
-            YminE = 100.0# / (10 ^ (Yirmin / DivT))
-            YmaxE = 100.0# / (10 ^ (Yirmax / DivT))
+            YtopE = 100.0# / (10 ^ (Yirmin / DivT))
+            YbottE = 100.0# / (10 ^ (Yirmax / DivT))
         Else
             ' With %T data, 41943.04 makes a raw 4194304 read as 100.
-            YminE = Yirmax / DivT
-            YmaxE = Yirmin / DivT
+            YtopE = Yirmax / DivT
+            YbottE = Yirmin / DivT
         End If
 
-        YminF = CSng(Math.Round(YminE, 2))
-        YmaxF = CSng(Math.Round(YmaxE, 2))
+        YtopF = Math.Round(YtopE, 2)
+        YbottF = Math.Round(YbottE, 2)
 
         ' Rounds the top up to a multiple of 10 and pulls it down by 5 when there is at least 5 of
         ' slack. 83.2 gives 90 - 5 = 85 with Start05 set, while 87 stays at 90.
-        Ytop0 = (Int(YminF / 10) + 1) * 10
+        Ytop0 = (Int(YtopF / 10) + 1) * 10
         Start05 = False
-        If Ytop0 - YminF >= 5 Then
+        If Ytop0 - YtopF >= 5 Then
             Ytop0 = Ytop0 - 5
             Start05 = True
         End If
         ' Same for the bottom: 12.4 gives 10, and 17 gives 15 with End05 set.
-        Ybott0 = Int(YmaxF / 10) * 10
+        Ybott0 = Int(YbottF / 10) * 10
         End05 = False
-        If YmaxF - Ybott0 >= 5 Then
+        If YbottF - Ybott0 >= 5 Then
             Ybott0 = Ybott0 + 5
             End05 = True
         End If

@@ -255,7 +255,7 @@ Module Module2
     ''' </summary>
     Public Sub Graf(ByVal hpDC As Integer, ByVal Lg As Integer, ByVal Wg As Integer, ByVal Tg As Integer, ByVal Hg As Integer) 'Draw the graph on DC
 
-        Dim Col2, Col0 As Integer
+        Dim hPenInterp, Col0 As Integer
         Dim Ov2 As Boolean
         Dim hPenI, hpenOld As Integer 'GDI objects
         Dim ii As Short
@@ -264,7 +264,7 @@ Module Module2
         Col0 = ColorTranslator.ToWin32(Color.Black) ' Color of Interpolated Points
         Ov2 = True 'Flag to stop painting pixels
         hPenI = CreatePen(PS_SOLID, 1, Col3) 'Pen to Real outputs or peaks that are plotted
-        Col2 = CreatePen(PS_SOLID, 1, Col0) 'Pen to interpolated points
+        hPenInterp = CreatePen(PS_SOLID, 1, Col0) 'Pen to interpolated points
         hpenOld = SelectObject(hpDC, hPenI) 'Change the pen to hPenI
 
         yt = Tg + (Hg / (Ytop - Ybott)) * (Ytop - (Yir(InicN)) / DivT)
@@ -283,7 +283,7 @@ Module Module2
         Next
         SelectObject(hpDC, hpenOld)
         DeleteObject(hPenI)
-        DeleteObject(Col2)
+        DeleteObject(hPenInterp)
 
     End Sub
     ''' <summary>
